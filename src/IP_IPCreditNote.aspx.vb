@@ -21,6 +21,7 @@ Partial Class IP_IPCreditNote
         Dim _GHospital As New Cylaza.Mediware.CAS.Core.HospitalDto
         _GHospital = Hosp.Retrieve(htab).ElementAtOrDefault(0)
         decimalCnt = Convert.ToInt32(Convert.ToDecimal(_GHospital.HospitalDecimal))
+        decimalcount = decimalCnt
 
         Dim taxReq As String
 

@@ -1056,26 +1056,25 @@ Partial Public Class IP_IPCreditNote
     ''' <summary>
     ''' Fields declared with Dim at class level are Private to the page. ASP.NET builds a new page
     ''' object for every request, including postbacks and the partial postbacks raised through the
-    ''' update panels. So this field and the other instance fields below start as Nothing or zero on
+    ''' update panels. So this field and the other instance fields below are created afresh on
     ''' each request and carry nothing over from the previous one. Anything a later postback needs
     ''' has to be rebuilt in that request or read back from the posted controls.
     ''' </summary>
-    Dim _genFun As GenFunction
+    Dim _genFun As New GenFunction
     ''' <summary>
     ''' Starts as Nothing on every request. Code that reads it before assigning it in the same
     ''' request gets Nothing, not the table filled during an earlier postback.
     ''' </summary>
     Dim dt As DataTable
     ''' <summary>
-    ''' Like the other instance fields, this starts as Nothing on each request. It has to be created
-    ''' within the request before any member is called on it, or the call fails with a
-    ''' NullReferenceException.
+    ''' Like the other instance fields, this is created anew with each page object, so every
+    ''' request has its own.
     ''' </summary>
-    Dim crobj As IPcreditnoteBLL
+    Dim crobj As New IPcreditnoteBLL
     ''' <summary>
-    ''' Starts as Nothing per request, under the same rule as crobj above.
+    ''' Created per request, under the same rule as crobj above.
     ''' </summary>
-    Private _GBill As PharmacyBLL
+    Private _GBill As New PharmacyBLL
     ''' <summary>
     ''' Because this field is Shared, there is one value per application domain, not one per page or
     ''' per user. Every request from every user reads and writes the same amount. It is not cleared
@@ -1084,18 +1083,21 @@ Partial Public Class IP_IPCreditNote
     ''' Decimal among these amount fields, while the section copay fields below are Double.
     ''' </summary>
     Public Shared noinsured_amount As Decimal
+    ''' <summary>
+    ''' The refund rows GenBtn_Click collects, read again by saveserverbtn_Click on a later postback.
+    ''' Shared like noinsured_amount, so it outlives the page object of the request that filled it.
+    ''' </summary>
+    Public Shared firstdt As New DataTable
 
     ''' <summary>
     ''' The fully qualified name refers to the same BillingBLL type that the Imports at the top
-    ''' already makes available unqualified. It starts as Nothing on each request.
+    ''' already makes available unqualified. It is created with each page object.
     ''' </summary>
-    Dim billBLL As Cylaza.Mediware.CAS.Domain.BillingBLL
+    Dim billBLL As New Cylaza.Mediware.CAS.Domain.BillingBLL
     ''' <summary>
-    ''' An Integer that is zero at the start of every request until assigned. This field and
-    ''' decimalCnt further down are two separate fields. Assigning one leaves the other at its own
-    ''' value, so any rounding or formatting that uses one of them depends on that particular field
-    ''' having been set in the same request. If neither is set, both are 0, and rounding to 0 places
-    ''' turns 12.75 into 13.
+    ''' An Integer that is zero at the start of every request until assigned. Page_Load copies the
+    ''' hospital's decimal places into it from decimalCnt further down, so the rounding and
+    ''' formatting that read this field use the same count as those that read decimalCnt.
     ''' </summary>
     Private decimalcount As Integer
     ''' <summary>
@@ -1136,9 +1138,8 @@ Partial Public Class IP_IPCreditNote
     ''' </summary>
     Dim surgeryBottomCopay As Double
     ''' <summary>
-    ''' This is separate from decimalcount above, despite the similar name, and both are Integer
-    ''' fields that start at 0 on each request. A value stored in one is not visible through the
-    ''' other.
+    ''' The hospital's decimal places, set in Page_Load, which also copies it into decimalcount
+    ''' above. Both are Integer fields that start at 0 on each request.
     ''' </summary>
     Private decimalCnt As Integer
     ''' <summary>

@@ -5,33 +5,6 @@ Namespace ASP
 Partial Public Class ip_ipcreditnote_aspx
     Inherits Global.IP_IPCreditNote
 
-    '''<summary>
-    '''hidPharmSgstCHSum control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidPharmSgstCHSum As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidPharmSgstCRSum control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidPharmSgstCRSum As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''btnclose control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents btnclose As Global.System.Web.UI.HtmlControls.HtmlInputSubmit
-
     <DebuggerNonUserCode>
     Private Function __BuildControlhidPharmSgstCHSum() As HtmlInputHidden
         Dim result As HtmlInputHidden

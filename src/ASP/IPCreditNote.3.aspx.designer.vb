@@ -5,11 +5,6 @@ Namespace ASP
 Partial Public Class ip_ipcreditnote_aspx
     Inherits Global.IP_IPCreditNote
 
-    '''<summary>
-    '''hidRoomTotSgstCR control.
-    '''</summary>
-    Protected WithEvents hidRoomTotSgstCR As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
     <DebuggerNonUserCode()>
     Private Function __BuildControlhidRoomTotSgstCR() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()

@@ -10,285 +10,6 @@ Namespace ASP
 Partial Public Class ip_ipcreditnote_aspx
     Inherits Global.IP_IPCreditNote
 
-    '''<summary>
-    '''Head1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents Head1 As Global.System.Web.UI.HtmlControls.HtmlHead
-
-    '''<summary>
-    '''ScriptManager1 control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents ScriptManager1 As Global.System.Web.UI.ScriptManager
-
-    '''<summary>
-    '''GenBtn control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents GenBtn As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''saveserverbtn control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents saveserverbtn As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''srchbtnservr control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents srchbtnservr As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''srcbtcreditnote control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents srcbtcreditnote As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''delebtcreditnote control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents delebtcreditnote As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''hidDecimalcount control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidDecimalcount As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidRoomTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidRoomTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidServiceTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidServiceTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidVisitTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidVisitTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidSurgTopTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidSurgTopTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidSurgBottomTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidSurgBottomTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidLBTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidLBTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidPharmTaxOnNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidPharmTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidTax control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidTax As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hidTaxReq control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hidTaxReq As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''hdnUserShift control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents hdnUserShift As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-    '''<summary>
-    '''txtdisdate control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtdisdate As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtbillno control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtbillno As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''srchimg control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents srchimg As Global.System.Web.UI.HtmlControls.HtmlImage
-
-    '''<summary>
-    '''txtbillnoserver control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtbillnoserver As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''txtsearchserver control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtsearchserver As Global.System.Web.UI.WebControls.Button
-
-    '''<summary>
-    '''txttype control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txttype As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtcustmr control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtcustmr As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtinsurance control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtinsurance As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''cancelLBL control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents cancelLBL As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''txtCopayCustomer control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtCopayCustomer As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtpolicy control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtpolicy As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtpolicyno control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtpolicyno As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtscheme control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtscheme As Global.System.Web.UI.HtmlControls.HtmlInputText
-
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
     Private Shared __fileDependencies As Object
@@ -444,6 +165,7 @@ Partial Public Class ip_ipcreditnote_aspx
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
         button.ID = "GenBtn"
+        AddHandler button.Click, AddressOf Me.GenBtn_Click
         button.Text = "Button"
         DirectCast(button, IAttributeAccessor).SetAttribute("Style", "display: none")
         Return button
@@ -456,6 +178,7 @@ Partial Public Class ip_ipcreditnote_aspx
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
         button.ID = "saveserverbtn"
+        AddHandler button.Click, AddressOf Me.saveserverbtn_Click
         button.Text = "Button"
         DirectCast(button, IAttributeAccessor).SetAttribute("Style", "display: none")
         Return button
@@ -468,6 +191,7 @@ Partial Public Class ip_ipcreditnote_aspx
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
         button.ID = "srchbtnservr"
+        AddHandler button.Click, AddressOf Me.srchbtnservr_Click
         button.Text = "Button"
         DirectCast(button, IAttributeAccessor).SetAttribute("Style", "display: none")
         Return button
@@ -492,6 +216,7 @@ Partial Public Class ip_ipcreditnote_aspx
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
         button.ID = "delebtcreditnote"
+        AddHandler button.Click, AddressOf Me.delebtcreditnote_Click
         button.Text = "Button"
         DirectCast(button, IAttributeAccessor).SetAttribute("Style", "display: none")
         Return button
@@ -660,6 +385,7 @@ Partial Public Class ip_ipcreditnote_aspx
         button.TemplateControl = Me
         button.ApplyStyleSheetSkin(Me)
         button.ID = "txtbillnoserver"
+        AddHandler button.Click, AddressOf Me.txtbillnoserver_Click
         button.Text = ""
         DirectCast(button, IAttributeAccessor).SetAttribute("Style", "display: none")
         Return button
