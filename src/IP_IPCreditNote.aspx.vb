@@ -300,6 +300,16 @@ Partial Class IP_IPCreditNote
                                 _genFun.RunScript(Me, " ShowError('Warning', 'Bill not found');", True)
                             End If
 
+                            Dim CopayTable As New DataTable
+                            CopayTable = _GBill.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
+
+                            If CopayTable Is Nothing Then
+                                'leave previous value
+                            ElseIf CopayTable.Rows.Count > 0 Then
+                                hidinsslno.Value = CopayTable.Rows(0).Item("ins_slno").ToString
+                                hfcopabased.Value = CopayTable.Rows(0).Item("IP_COPERBASEDON").ToString()
+                            End If
+
                             Dim dtroom As DataTable
                             dtroom = roomrentfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
                             rptroomrent.DataSource = dtroom
@@ -337,16 +347,6 @@ Partial Class IP_IPCreditNote
                             DsurBottom = Surgeryfunbottom(hidsrslno.Value)
                             rptsurgBottom.DataSource = DsurBottom
                             rptsurgBottom.DataBind()
-
-                            Dim CopayTable As New DataTable
-                            CopayTable = _GBill.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
-
-                            If CopayTable Is Nothing Then
-                                'leave previous value
-                            ElseIf CopayTable.Rows.Count > 0 Then
-                                hidinsslno.Value = CopayTable.Rows(0).Item("ins_slno").ToString
-                                hfcopabased.Value = CopayTable.Rows(0).Item("IP_COPERBASEDON").ToString()
-                            End If
 
                             InsertTransactionBlock()
 
