@@ -337,6 +337,7 @@ Partial Class IP_IPCreditNote
 
                             Dim DsurTOP As DataTable
                             DsurTOP = Surgeryfunctop(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                            hidsrslno.Value = ""
                             If DsurTOP.Rows.Count > 0 Then
                                 hidsrslno.Value = DsurTOP.Rows(1).Item("mslno").ToString()
                                 rptsurgTop.DataSource = DsurTOP

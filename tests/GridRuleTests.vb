@@ -185,6 +185,13 @@ Public Class GridRuleTests
         Assert.Equal({10D, 450D, 450D}, figures(scope))
         ' 1000 billed - 400 refunded = 600.
         Assert.Equal({0D, 1000D, 600D}, figures(theatreTime))
+
+        ' A bill without surgery loaded next on the same screen shows none of these procedures.
+        Dim other As New Bill()
+        other.AddRoom(Category("Ward"), 1, 100)
+        LoadBill(page, other)
+        Assert.Equal(other.Number, page.Value("txtbillno"))
+        Assert.Empty(page.Items("rptsurgBottom"))
     End Sub
 
     <Fact>
