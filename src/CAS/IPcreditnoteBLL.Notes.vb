@@ -105,8 +105,11 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         ''' <summary>The refund of the saved line: the columns every grid shows the same way.</summary>
-        Private Shared Sub SetRefund(row As DataRow, line As DataRow, discountPercentColumn As String)
+        Private Shared Sub SetRefund(row As DataRow, line As DataRow, discountPercentColumn As String, slno As Integer)
+            row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
             row("RefRate") = Str(line("rin_rate"))
+            row("copay") = Str(line("rin_copayment"))
+            row("ric_slno") = Str(line("ric_slno"))
             row("Discount") = Str(line("rin_disamt"))
             row(discountPercentColumn) = Str(line("rin_disper"))
             row("Rate") = Str(line("rid_actualrate"))
@@ -131,9 +134,8 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Sub
 
         ''' <summary>Net amount of a bill line and its balance after all live refunds.</summary>
-        Private Shared Sub SetAmounts(row As DataRow, netColumn As String, net As Decimal, refunded As Decimal, hasBillLine As Boolean)
-            If Not hasBillLine Then Return
-            row(netColumn) = Str(net)
+        Private Shared Sub SetAmounts(row As DataRow, net As Decimal, refunded As Decimal)
+            row("NetAmnt") = Str(net)
             row("Balance") = Str(net - refunded)
         End Sub
 
@@ -151,8 +153,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             For Each line As DataRow In saved.Rows
                 Dim b As DataRow = FindLine(bill, "rm_slno", Str(line("rin_moduleslno")))
                 Dim row As DataRow = grid.NewRow()
-                SetRefund(row, line, "DisP")
-                row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                SetRefund(row, line, "DisP", slno)
                 row("Category") = If(b Is Nothing, Str(line("rin_pcdesc")), Str(b("pc_desc")))
                 row("Categorycode") = Str(line("pc_code"))
                 Select Case Str(line("rmc_occupby"))
@@ -162,17 +163,15 @@ Namespace Cylaza.Mediware.CAS.Domain
                 End Select
                 row("Qty") = If(b Is Nothing, Str(line("rin_qty")), Str(b("rdn_days")))
                 If b IsNot Nothing Then
-                    SetAmounts(row, "NetAmnt", Dec(b("rdn_days")) * Dec(b("rdn_amount")) - Dec(b("rdn_disamt")), Dec(b("rdn_refnetamt")), True)
+                    SetAmounts(row, Dec(b("rdn_days")) * Dec(b("rdn_amount")) - Dec(b("rdn_disamt")), Dec(b("rdn_refnetamt")))
                     row("copayper") = Str(b("copayper"))
                 End If
                 row("RefQty") = Str(line("rin_qty"))
                 row("refNetAmnt") = Str(line("rin_netamt"))
-                row("copay") = Str(line("rin_copayment"))
                 row("pdcode") = Str(line("pd_code"))
                 row("rtcode") = Str(line("rt_code"))
                 row("mslno") = Str(line("rin_moduleslno"))
                 row("rpcscheme") = Str(line("ric_scheme"))
-                row("ric_slno") = Str(line("ric_slno"))
                 row("Acttax") = Str(line("rin_tottax"))
                 grid.Rows.Add(row)
                 slno += 1
@@ -204,24 +203,21 @@ Namespace Cylaza.Mediware.CAS.Domain
                         headed = True
                     End If
                     Dim row As DataRow = grid.NewRow()
-                    SetRefund(row, line, "DisP")
-                    row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                    SetRefund(row, line, "DisP", slno)
                     row("Categorycode") = category
                     row("Procedures") = If(b Is Nothing, "", Str(b("pdc_desc")))
                     row("Hourly") = If(Str(line("ric_hour")) = "N", "No", "Yes")
                     If b IsNot Nothing Then
                         row("Qty") = Str(b("svn_qty"))
-                        SetAmounts(row, "NetAmnt", Dec(b("svn_qty")) * Dec(b("svn_rate")) - Dec(b("svn_disamt")), Dec(b("svn_refnetamt")), True)
+                        SetAmounts(row, Dec(b("svn_qty")) * Dec(b("svn_rate")) - Dec(b("svn_disamt")), Dec(b("svn_refnetamt")))
                         row("copayperc") = Str(b("ip_copaymentper"))
                     End If
                     row("RefQty") = Str(line("rin_qty"))
                     row("refNetAmnt") = Str(line("rin_netamt"))
-                    row("copay") = Str(line("rin_copayment"))
                     row("pdcode") = Str(line("pd_code"))
                     row("richour") = Str(line("ric_hour"))
                     row("mslno") = Str(line("rin_moduleslno"))
                     row("rpcscheme") = Str(line("ric_scheme"))
-                    row("RIC_SLNO") = Str(line("ric_slno"))
                     grid.Rows.Add(row)
                     slno += 1
                 Next
@@ -243,24 +239,21 @@ Namespace Cylaza.Mediware.CAS.Domain
             For Each line As DataRow In saved.Rows
                 Dim b As DataRow = FindLine(bill, "vs_slno", Str(line("rin_moduleslno")))
                 Dim row As DataRow = grid.NewRow()
-                SetRefund(row, line, "DisP")
-                row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                SetRefund(row, line, "DisP", slno)
                 row("CategoryCode") = Str(line("pc_code"))
                 row("Qty") = "1"
                 If b IsNot Nothing Then
                     row("Doctor") = Str(b("docname"))
                     row("VisitType") = Str(b("vsc_desc"))
-                    SetAmounts(row, "NetAmnt", Dec(b("vsn_rate")) - Dec(b("vsn_disamt")), Dec(b("vsn_refnetamt")), True)
+                    SetAmounts(row, Dec(b("vsn_rate")) - Dec(b("vsn_disamt")), Dec(b("vsn_refnetamt")))
                     row("copayperc") = Str(b("vsn_copaymentper"))
                 End If
                 row("RefQty") = Str(line("rin_qty"))
                 row("refNetAmnt") = Str(line("rin_netamt"))
-                row("copay") = Str(line("rin_copayment"))
                 row("pdcode") = Str(line("pd_code"))
                 row("mslno") = Str(line("rin_moduleslno"))
                 row("rpcscheme") = Str(line("ric_scheme"))
                 row("vs_code") = Str(line("vs_code"))
-                row("ric_slno") = Str(line("ric_slno"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -284,8 +277,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             For Each line As DataRow In saved.Rows
                 Dim b As DataRow = FindLine(bill, "bmc_slno", Str(line("rin_moduleslno")), "itc_slno", Str(line("bmc_cnt")))
                 Dim row As DataRow = grid.NewRow()
-                SetRefund(row, line, "DisP")
-                row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                SetRefund(row, line, "DisP", slno)
                 row("Category") = Str(line("rin_pcdesc"))
                 row("CategoryCode") = Str(line("pc_code"))
                 row("Qty") = Str(line("rin_qty"))
@@ -295,18 +287,16 @@ Namespace Cylaza.Mediware.CAS.Domain
                     row("Loose") = Str(b("bdn_loose"))
                     row("balanceloose") = Str(Dec(b("bdn_loose")) - Dec(b("bdn_retlos")))
                     row("itn_breakqty") = Str(b("itn_breakqty"))
-                    SetAmounts(row, "NetAmnt", Dec(b("bdn_qty")) * Dec(b("rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_ipcrnoteamt")), True)
+                    SetAmounts(row, Dec(b("bdn_qty")) * Dec(b("rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_ipcrnoteamt")))
                     row("copayperc") = Str(b("rpn_copaymentper"))
                 End If
                 row("refNetAmnt") = Str(line("rin_netamt"))
-                row("copay") = Str(line("rin_copayment"))
                 row("pdcode") = Str(line("pd_code"))
                 row("rpcscheme") = Str(line("ric_scheme"))
                 row("mslno") = Str(line("rin_moduleslno"))
                 row("itc_docno") = Str(line("itc_docno"))
                 row("itc_doctype") = Str(line("itc_doctype"))
                 row("itc_slno") = Str(line("bmc_cnt"))
-                row("ric_slno") = Str(line("ric_slno"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -342,26 +332,23 @@ Namespace Cylaza.Mediware.CAS.Domain
                         headed = True
                     End If
                     Dim row As DataRow = grid.NewRow()
-                    SetRefund(row, line, "DisP")
-                    row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                    SetRefund(row, line, "DisP", slno)
                     row("Category") = Str(line("rin_pcdesc"))
                     row("CategoryCode") = Str(line("pc_code"))
                     If b IsNot Nothing Then
                         row("Procedures") = Str(b("pdc_desc"))
                         row("RefQty") = Str(b("refqty"))
                         row("BalQty") = Str(Dec(b("pdn_qty")) - Dec(b("refqty")))
-                        SetAmounts(row, "NetAmnt", Dec(b("pdn_qty")) * Dec(b("pdn_rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_refnetamt")), True)
+                        SetAmounts(row, Dec(b("pdn_qty")) * Dec(b("pdn_rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_refnetamt")))
                         row("copayperc") = Str(b("rpn_copaymentper"))
                         row("deductperc") = Str(b("bmn_deductper"))
                     End If
                     row("RefQty2") = Str(line("rin_qty"))
                     row("refNetAmnt") = Str(line("rin_netamt"))
-                    row("copay") = Str(line("rin_copayment"))
                     row("pdcode") = Str(line("pd_code"))
                     row("mslno") = billSlno
                     row("rpcscheme") = Str(line("ric_scheme"))
                     row("bmc_cnt") = Str(line("bmc_cnt"))
-                    row("ric_slno") = Str(line("ric_slno"))
                     grid.Rows.Add(row)
                     slno += 1
                 Next
@@ -389,23 +376,20 @@ Namespace Cylaza.Mediware.CAS.Domain
                 Dim b As DataRow = FindLine(bill, "srslno", Str(line("rin_moduleslno")), "pccode", Str(line("pc_code")),
                                             "sr_fee", Str(line("sr_fee")), "docode", Str(line("do_code")))
                 Dim row As DataRow = grid.NewRow()
-                SetRefund(row, line, "DisP")
-                row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                SetRefund(row, line, "DisP", slno)
                 row("docode") = Str(line("do_code"))
                 row("Category") = Str(line("rin_pcdesc"))
                 row("Categorycode") = Str(line("pc_code"))
                 If b IsNot Nothing Then
                     row("Doctor") = Str(b("docname"))
-                    SetAmounts(row, "NetAmnt", Dec(b("amt")) - Dec(b("dis")),
-                               Convert.ToDecimal(FetchSurgeryRATEDetailstop(Str(line("pc_code")), dmcSlno, "")), True)
+                    SetAmounts(row, Dec(b("amt")) - Dec(b("dis")),
+                               Convert.ToDecimal(FetchSurgeryRATEDetailstop(Str(line("pc_code")), dmcSlno, "")))
                     row("copayer") = Str(b("copayer"))
                 End If
                 row("RefNetAmnt") = Str(line("rin_netamt"))
-                row("copay") = Str(line("rin_copayment"))
                 row("mslno") = Str(line("rin_moduleslno"))
                 row("srcode") = Str(line("sr_code"))
                 row("sr_fee") = Str(line("sr_fee"))
-                row("RIC_SLNO") = Str(line("ric_slno"))
                 row("rpcscheme") = Str(line("ric_scheme"))
                 grid.Rows.Add(row)
                 slno += 1
@@ -427,22 +411,19 @@ Namespace Cylaza.Mediware.CAS.Domain
                 If Not bills.ContainsKey(surgery) Then bills(surgery) = FetchSurgeryDetailsBottom(surgery)
                 Dim b As DataRow = FindLine(bills(surgery), "pd_code", Str(line("pd_code")))
                 Dim row As DataRow = grid.NewRow()
-                SetRefund(row, line, "Disp")
-                row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
+                SetRefund(row, line, "Disp", slno)
                 row("PDCode") = Str(line("pd_code"))
                 row("Hourly") = Str(line("ric_hour"))
                 If b IsNot Nothing Then
                     row("Procedures") = Str(b("pdc_desc"))
                     row("Qty") = Str(b("srn_qty"))
-                    SetAmounts(row, "NetAmnt", Dec(b("pdn_amount")), Dec(b("son_refund")), True)
+                    SetAmounts(row, Dec(b("pdn_amount")), Dec(b("son_refund")))
                     row("copayper") = Str(b("rpn_copaymentper"))
                 End If
                 row("RefQty") = Str(line("rin_qty"))
                 row("RefNetAmount") = Str(line("rin_netamt"))
-                row("CoPay") = Str(line("rin_copayment"))
                 row("mslno") = surgery
                 row("srcode") = Str(line("sr_code"))
-                row("ric_slno") = Str(line("ric_slno"))
                 row("RPC_SCHEME") = Str(line("ric_scheme"))
                 grid.Rows.Add(row)
                 slno += 1
