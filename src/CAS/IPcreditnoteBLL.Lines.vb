@@ -98,7 +98,8 @@ Namespace Cylaza.Mediware.CAS.Domain
                 True, "dmc", dmcSlno)
         End Function
 
-        Private Shared Function ServiceLines(dmcSlno As String) As DataTable
+        ''' <summary>Service lines; SVN_REFNETAMT is what credit notes refunded on each.</summary>
+        Public Function FetchServicesDetails(dmcSlno As String) As DataTable
             Return Lines(
                 "select s.sv_slno, s.dmc_slno, s.pd_code, p.pdc_desc, p.pdc_hour, p.pc_code, c.pc_desc, " &
                 "s.svn_qty, s.svn_rate, s.svn_disper, s.svn_disamt, f.net as svn_refnetamt, f.qty as svn_refqty, " &
@@ -112,18 +113,14 @@ Namespace Cylaza.Mediware.CAS.Domain
                 False, "dmc", dmcSlno)
         End Function
 
-        ''' <summary>Service lines; SVN_REFNETAMT is what credit notes refunded on each.</summary>
-        Public Function FetchServicesDetails(dmcSlno As String) As DataTable
-            Return ServiceLines(dmcSlno)
-        End Function
-
         ''' <summary>Service lines with the quantity (SVN_REFQTY) and amount (SVN_REFNETAMT)
         ''' credit notes refunded on each.</summary>
         Public Function FetchServicesDetailSearch(dmcSlno As String) As DataTable
-            Return ServiceLines(dmcSlno)
+            Return FetchServicesDetails(dmcSlno)
         End Function
 
-        Private Shared Function VisitLines(dmcSlno As String) As DataTable
+        ''' <summary>Doctor visits; VSN_REFNETAMT is what credit notes refunded on each.</summary>
+        Public Function FetchVisitDetails(dmcSlno As String) As DataTable
             Return Lines(
                 "select v.vs_slno, v.dmc_slno, v.do_code, o.doc_name as docname, v.vs_code, vt.vsc_desc, " &
                 "v.vsn_rate, v.vsn_disper, v.vsn_disamt, f.net as vsn_refnetamt, f.qty as vsn_refqty, v.rpc_scheme, " &
@@ -137,14 +134,9 @@ Namespace Cylaza.Mediware.CAS.Domain
                 False, "dmc", dmcSlno)
         End Function
 
-        ''' <summary>Doctor visits; VSN_REFNETAMT is what credit notes refunded on each.</summary>
-        Public Function FetchVisitDetails(dmcSlno As String) As DataTable
-            Return VisitLines(dmcSlno)
-        End Function
-
         ''' <summary>Doctor visits with what credit notes refunded on each.</summary>
         Public Function FetchVisitDetailsSearch(dmcSlno As String) As DataTable
-            Return VisitLines(dmcSlno)
+            Return FetchVisitDetails(dmcSlno)
         End Function
 
         ''' <summary>Pharmacy issue lines; BMN_IPCRNOTEAMT is what credit notes refunded on each
