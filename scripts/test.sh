@@ -11,5 +11,7 @@ trap 'bash "$root/scripts/stack.sh" down test' EXIT
 FRESH=1 bash "$root/scripts/stack.sh" up test
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 # -noappdomain: unloading the tests' AppDomain can leave Mono's timer thread spinning after the run.
+# The tests' requests have no time limit of their own (tests/Support/Screen.vb); a run that hangs is
+# stopped after 10 minutes and fails.
 IPCN_WEB_PORT=$WEB_PORT CAS_DB_PORT=$DB_PORT \
-  mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" "$root/tests/bin/Tests.dll" -parallel none -noappdomain "$@"
+  timeout 600 mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" "$root/tests/bin/Tests.dll" -parallel none -noappdomain "$@"

@@ -230,7 +230,12 @@ Public Class Screen
         request.Method = method
         request.CookieContainer = cookies
         request.AllowAutoRedirect = False
-        request.Timeout = 120000
+        ' No time limits here: under Mono each one is a timer (per request, per read, per idle
+        ' connection) that stays in the timer thread's list after the run, and sorting that list as
+        ' the process exits can crash the runner after every test passed. scripts/test.sh limits the run.
+        request.Timeout = Threading.Timeout.Infinite
+        request.ReadWriteTimeout = Threading.Timeout.Infinite
+        request.ServicePoint.MaxIdleTime = Threading.Timeout.Infinite
         If headers IsNot Nothing Then
             For Each pair As KeyValuePair(Of String, String) In headers
                 request.Headers(pair.Key) = pair.Value
