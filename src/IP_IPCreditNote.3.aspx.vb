@@ -106,7 +106,7 @@ Partial Class IP_IPCreditNote
                             dr("CategoryCode") = dtgen.Rows(i)("pc_code").ToString
                             dr("Procedures") = dtgen.Rows(i)("PDC_DESC").ToString
                             dr("RefQty") = dtgen.Rows(i)("REFQTY").ToString
-                            dr("BalQty") = CDbl(dtgen.Rows(i)("PDN_QTY").ToString) - CDbl(dtgen.Rows(i)("REFQTY").ToString)
+                            dr("BalQty") = CDbl(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty
                             dr("Rate") = dtgen.Rows(i)("PDN_RATE").ToString
                             dr("DisP") = dtgen.Rows(i)("BMN_DISPER").ToString
                             Dim amount, Dis As Decimal

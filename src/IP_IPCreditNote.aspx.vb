@@ -296,67 +296,67 @@ Partial Class IP_IPCreditNote
                                 txtinsurance.Value = bill.Rows(0).Item("INSURANCE").ToString()
                                 txtscheme.Value = bill.Rows(0).Item("SCHEME").ToString()
 
-                            Else
-                                _genFun.RunScript(Me, " ShowError('Warning', 'Bill not found');", True)
-                            End If
+                                Dim CopayTable As New DataTable
+                                CopayTable = _GBill.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
 
-                            Dim CopayTable As New DataTable
-                            CopayTable = _GBill.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
+                                If CopayTable Is Nothing Then
+                                    'leave previous value
+                                ElseIf CopayTable.Rows.Count > 0 Then
+                                    hidinsslno.Value = CopayTable.Rows(0).Item("ins_slno").ToString
+                                    hfcopabased.Value = CopayTable.Rows(0).Item("IP_COPERBASEDON").ToString()
+                                End If
 
-                            If CopayTable Is Nothing Then
-                                'leave previous value
-                            ElseIf CopayTable.Rows.Count > 0 Then
-                                hidinsslno.Value = CopayTable.Rows(0).Item("ins_slno").ToString
-                                hfcopabased.Value = CopayTable.Rows(0).Item("IP_COPERBASEDON").ToString()
-                            End If
+                                Dim dtroom As DataTable
+                                dtroom = roomrentfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                rptroomrent.DataSource = dtroom
+                                rptroomrent.DataBind()
 
-                            Dim dtroom As DataTable
-                            dtroom = roomrentfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            rptroomrent.DataSource = dtroom
-                            rptroomrent.DataBind()
+                                Dim dtservice As DataTable
+                                dtservice = servicesfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                rptservices.DataSource = dtservice
+                                rptservices.DataBind()
 
-                            Dim dtservice As DataTable
-                            dtservice = servicesfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            rptservices.DataSource = dtservice
-                            rptservices.DataBind()
+                                Dim Dvisit As DataTable
+                                Dvisit = visitfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                rptvisit.DataSource = Dvisit
+                                rptvisit.DataBind()
 
-                            Dim Dvisit As DataTable
-                            Dvisit = visitfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            rptvisit.DataSource = Dvisit
-                            rptvisit.DataBind()
+                                Dim Dpharm As DataTable
+                                Dpharm = pharmfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                rptpharmacy.DataSource = Dpharm
+                                rptpharmacy.DataBind()
 
-                            Dim Dpharm As DataTable
-                            Dpharm = pharmfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            rptpharmacy.DataSource = Dpharm
-                            rptpharmacy.DataBind()
+                                Dim Dgeneral As DataTable
+                                Dgeneral = genbillfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                rptgeneralbill.DataSource = Dgeneral
+                                rptgeneralbill.DataBind()
 
-                            Dim Dgeneral As DataTable
-                            Dgeneral = genbillfunc(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            rptgeneralbill.DataSource = Dgeneral
-                            rptgeneralbill.DataBind()
-
-                            Dim DsurTOP As DataTable
-                            DsurTOP = Surgeryfunctop(Dt.Rows(0).Item("DMC_SLNO").ToString())
-                            hidsrslno.Value = ""
-                            If DsurTOP.Rows.Count > 0 Then
-                                hidsrslno.Value = DsurTOP.Rows(1).Item("mslno").ToString()
+                                Dim DsurTOP As DataTable
+                                DsurTOP = Surgeryfunctop(Dt.Rows(0).Item("DMC_SLNO").ToString())
+                                hidsrslno.Value = ""
+                                If DsurTOP.Rows.Count > 0 Then
+                                    hidsrslno.Value = DsurTOP.Rows(1).Item("mslno").ToString()
+                                End If
                                 rptsurgTop.DataSource = DsurTOP
                                 rptsurgTop.DataBind()
+
+                                Dim DsurBottom As DataTable
+                                DsurBottom = Surgeryfunbottom(hidsrslno.Value)
+                                rptsurgBottom.DataSource = DsurBottom
+                                rptsurgBottom.DataBind()
+
+                                InsertTransactionBlock()
+
+                                _genFun.RunScript(Me, "$('#hidCancelFlag').val('N');", True)
+
+                                _genFun.RunScript(Me, "  $('#btnGendiv').show(); $('#btnGen').show();", True)
+
+                                _genFun.RunScript(Me, " $('#btndeletecreditnote').css({'pointer-events':'none','opacity':'0.5'});", True)
+                                _genFun.RunScript(Me, " $('#btnsearchcreditnote').css({'pointer-events':'none','opacity':'0.5'});", True)
+                            Else
+                                resetcontrols()
+                                _genFun.RunScript(Me, " ShowError('Warning', 'Bill not found');", True)
                             End If
-
-                            Dim DsurBottom As DataTable
-                            DsurBottom = Surgeryfunbottom(hidsrslno.Value)
-                            rptsurgBottom.DataSource = DsurBottom
-                            rptsurgBottom.DataBind()
-
-                            InsertTransactionBlock()
-
-                            _genFun.RunScript(Me, "$('#hidCancelFlag').val('N');", True)
-
-                            _genFun.RunScript(Me, "  $('#btnGendiv').show(); $('#btnGen').show();", True)
-
-                            _genFun.RunScript(Me, " $('#btndeletecreditnote').css({'pointer-events':'none','opacity':'0.5'});", True)
-                            _genFun.RunScript(Me, " $('#btnsearchcreditnote').css({'pointer-events':'none','opacity':'0.5'});", True)
                         Else
                             resetcontrols()
                             RemoveTransactionBlock()

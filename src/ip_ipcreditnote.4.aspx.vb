@@ -53,8 +53,8 @@ Partial Class IP_IPCreditNote
             paramdto.SW_CODE = ddlSwipePOP.SelectedValue
             Dim iPTypeTemp As String() = ddlSwipePOP.SelectedValue.ToString().Split(",")
             Dim paytype As String = iPTypeTemp(0)
-            Dim billtype As String = iPTypeTemp(1)
-            If iPTypeTemp.Length > 0 Then
+            Dim billtype As String = If(iPTypeTemp.Length > 1, iPTypeTemp(1), Nothing)
+            If iPTypeTemp.Length > 1 Then
                 paramdto.BKC_CODE = iPTypeTemp(0)
                 paramdto.SW_CODE = iPTypeTemp(1)
             Else
@@ -93,7 +93,7 @@ Partial Class IP_IPCreditNote
             End Try
         End If
         paramdto.RID_DATE = Now
-        If txtchqdatePOP.Value <> "" Then
+        If txtexpdatePOP.Value <> "" Then
             Try
                 paramdto.RID_EXPDATE = Convert.ToDateTime(txtexpdatePOP.Value).ToString("dd/MM/yyyy hh:mm:ss tt")
             Catch ex As Exception
@@ -162,6 +162,7 @@ Partial Class IP_IPCreditNote
             Dim Category As String = ""
             Dim CategoryId As String = ""
             Dim copayamnt As Decimal = 0
+            Dim noninsuredamnt As Decimal = 0
 
             Dim tottaxpc As Double = 0
             Dim tottaxchpc As Double = 0
@@ -190,7 +191,7 @@ Partial Class IP_IPCreditNote
 
                     Category = firstdt.Rows(frst).Item("Category").ToString
                     CategoryId = firstdt.Rows(frst).Item("CategoryCode").ToString
-                    copayamnt = CDec(firstdt.Rows(frst).Item("RIN_COPAYMENT").ToString)
+                    copayamnt = copayamnt + CDec(firstdt.Rows(frst).Item("RIN_COPAYMENT").ToString)
 
 
                     If firstdt.Rows(frst).Item("rictype").ToString = "ROM" Then
@@ -215,15 +216,14 @@ Partial Class IP_IPCreditNote
 
 
                     If firstdt.Rows(frst).Item("rpcscheme").ToString = "N" Then
-                        paramdtodetl.RIN_NONINSURED = totnetamt
-                    Else
-                        paramdtodetl.RIN_NONINSURED = "0.00"
+                        noninsuredamnt = noninsuredamnt + System.Convert.ToDecimal(firstdt.Rows(frst).Item("netamnt").ToString)
                     End If
                 End If
             Next
 
             paramdtodetl.MH_CODE = Session("HoCode").ToString
             paramdtodetl.PC_CODE = CategoryId
+            paramdtodetl.RIN_NONINSURED = noninsuredamnt
             paramdtodetl.RIC_CACR = cmbpaytype.Value
             paramdtodetl.RIC_CANCEL = "N"
             paramdtodetl.RIC_SLNO = hidricslno.Value
@@ -392,12 +392,11 @@ Partial Class IP_IPCreditNote
 
         If retstr = "saved" Then
             _genFun.RunScript(Me, " ShowError('Info', 'Data saved successfully');", True)
+            resetcontrols()
+            RemoveTransactionBlock()
         Else
             _genFun.RunScript(Me, " ShowError('Error', 'Failed to save data');", True)
         End If
-
-        resetcontrols()
-        RemoveTransactionBlock()
 
         _genFun.RunScript(Me, "Tabsettings();", True)
         _genFun.RunScript(Me, "adjustHeight();", True)

@@ -106,8 +106,10 @@ Partial Public Class IP_IPCreditNote
 
                 If ipposteddtltab.Rows.Count > 0 Then
                     Dim dr As DataRow() = ipposteddtltab.[Select]("POC_FLAG = 'IPP' ")
-                    If dr.Count > 0 Then ipposteddtltab = dr.CopyToDataTable()
-                    Compdate = ipposteddtltab.Rows(0).Item("POD_DATE").ToString()
+                    If dr.Count > 0 Then
+                        ipposteddtltab = dr.CopyToDataTable()
+                        Compdate = ipposteddtltab.Rows(0).Item("POD_DATE").ToString()
+                    End If
                 End If
                 _genFun.ConvertToDate(txtdisdate.Value.Trim(), dtadmindat, "dd/MM/yyyy")
                 _genFun.ConvertToDate(Compdate, dtcomppostdat, "dd/MM/yyyy")
@@ -118,12 +120,12 @@ Partial Public Class IP_IPCreditNote
                 End If
             Else
                 errmsg = crobj.Billcancel(hidselricslno.Value, txtptno.Value.Trim(), Session("UserCode").ToString(), hfreason.Value.Trim(), hidcuscode.Value, txttype.Value, totalamount, txtbillno.Value)
-                If errmsg = "1" Then
-                    _genFun.RunScript(Me, "ShowError('Info','Data deleted successfully');", True)
-                    _genFun.RunScript(Me, "$('#lblcancel').show();", True)
-                Else
-                    _genFun.RunScript(Me, "ShowError('Error','Failed to delete data');", True)
-                End If
+            End If
+            If errmsg = "1" Then
+                _genFun.RunScript(Me, "ShowError('Info','Data deleted successfully');", True)
+                _genFun.RunScript(Me, "$('#lblcancel').show();", True)
+            ElseIf errmsg <> "" Then
+                _genFun.RunScript(Me, "ShowError('Error','Failed to delete data');", True)
             End If
             _genFun.RunScript(Me, "$('#btnGendiv').hide();$('#btnSavediv').hide();$('#btnCanceldiv').hide();$('#btnCancel').hide();", True)
             srchbtnservr_Click(Nothing, Nothing)

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class GenerateRuleTests
 
-    Private Shared Function Generated(bill As Bill) As Screen
+    Friend Shared Function Generated(bill As Bill) As Screen
         Dim ward As String = Category("Ward")
         bill.AddRoom(ward, 1, 1000, scheme:="Y")
         bill.AddRoom(ward, 1, 200, scheme:="N")

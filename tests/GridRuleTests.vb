@@ -136,7 +136,7 @@ Public Class GridRuleTests
     <Fact>
     Public Sub SurgeryFeesHaveOneHeaderAndAreAllListedWithTheirDiscountPercentAndBalance()
         Dim bill As New Bill()
-        Dim surgery As String = bill.AddSurgery("Appendectomy " & bill.Id)
+        Dim surgery As String = bill.AddSurgery("Dupuytren's release " & bill.Id)
         Dim surgeon As String = Category("Surgeon Fees"), anaesthetist As String = Category("Anaesthetist Fees"), assistant As String = Category("Assistant Fees")
         bill.AddSurgeryFee(surgery, "SUR", Masters.Doctor("Surgeon"), surgeon, 15000)
         bill.AddSurgeryFee(surgery, "ANS", Masters.Doctor("Anaesthetist"), anaesthetist, 5000, discount:=500)
@@ -147,7 +147,7 @@ Public Class GridRuleTests
         Dim page As Screen = Loaded(bill)
 
         Assert.Equal({"", "1", "2", "3"}, page.Column("rptsurgTop", "surgeryslno"))
-        Assert.Equal("Appendectomy " & bill.Id, page.Attribute("surgeryDOC", "value"))
+        Assert.Equal("Dupuytren's release " & bill.Id, page.Attribute("surgeryDOC", "value"))
         Assert.Contains("colspan='10'", page.Html)
         Dim rows As Dictionary(Of String, Integer) = page.Items("rptsurgTop").Skip(1).
             ToDictionary(Function(i) page.Value(Screen.Cell("rptsurgTop", i, "surgeryCATGCODE")))
@@ -192,6 +192,7 @@ Public Class GridRuleTests
         LoadBill(page, other)
         Assert.Equal(other.Number, page.Value("txtbillno"))
         Assert.Empty(page.Items("rptsurgBottom"))
+        Assert.Empty(page.Items("rptsurgTop"))
     End Sub
 
     <Fact>

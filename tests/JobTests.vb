@@ -311,7 +311,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J8_CancelIsRefusedForANotePostedToFinancialAccounting()
+    Public Sub J8_CancelIsRefusedForANotePostedToFinancialAccountingAndDoneAfterThePostingDate()
         Dim bill As New Bill()
         Dim ward As String = Category("Ward")
         Dim room As String = bill.AddRoom(ward, 2, 500)
@@ -326,9 +326,16 @@ Public Class JobTests
 
             Assert.Equal("Cannot cancel bill already posted into FA", page.Message())
             Assert.Equal("N", Db.Scalar("select ric_cancel from iprefundmast where ric_slno = @r", "r", note))
+
+            ' Postings end before the admission (three days before the bill): the note is cancelled, and the user is told so.
+            Db.Execute("update accpost set pod_date = @e where mh_code = 'H1' and pod_date = @d", "e", bill.BillDate.AddDays(-4), "d", bill.BillDate)
+            page = OpenToCancel(bill, note)
+            page.Click("delebtcreditnote")
+            Assert.Equal("Data deleted successfully", page.Message())
+            Assert.Equal("C", Db.Scalar("select ric_cancel from iprefundmast where ric_slno = @r", "r", note))
         Finally
             Db.Execute("update paramsettings set ipc_blockposted = 'N' where mh_code = 'H1'")
-            Db.Execute("delete from accpost where mh_code = 'H1' and pod_date = @d", "d", bill.BillDate)
+            Db.Execute("delete from accpost where mh_code = 'H1' and pod_date in (@d, @e)", "d", bill.BillDate, "e", bill.BillDate.AddDays(-4))
         End Try
     End Sub
 

@@ -262,8 +262,8 @@ Partial Public Class ip_ipcreditnote_aspx
         Dim target As Global.System.Web.UI.DataBoundLiteralControl = CType(sender, Global.System.Web.UI.DataBoundLiteralControl)
         container = CType(target.BindingContainer, Global.System.Web.UI.WebControls.RepeaterItem)
         target.SetDataBoundString(0, Global.System.Convert.ToString(container.DataItem("display"), Global.System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(1, Global.System.Convert.ToString(container.DataItem("Doctor"), Global.System.Globalization.CultureInfo.CurrentCulture))
-        target.SetDataBoundString(2, Global.System.Convert.ToString(container.DataItem("Doctor"), Global.System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(1, Global.System.Web.HttpUtility.HtmlEncode(Global.System.Convert.ToString(container.DataItem("Doctor"), Global.System.Globalization.CultureInfo.CurrentCulture)))
+        target.SetDataBoundString(2, Global.System.Web.HttpUtility.HtmlEncode(Global.System.Convert.ToString(container.DataItem("Doctor"), Global.System.Globalization.CultureInfo.CurrentCulture)))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

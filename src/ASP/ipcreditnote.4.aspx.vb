@@ -446,9 +446,9 @@ Namespace ASP
             ' serial or span renders as value='' or colspan=''. Numbers follow the current thread
             ' culture, so a decimal 1.5 becomes "1,5" under a culture with a comma decimal
             ' separator.
-            target.SetDataBoundString(1, System.Convert.ToString(container.DataItem("Slno"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(2, System.Convert.ToString(container.DataItem("cspan"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(3, System.Convert.ToString(container.DataItem("Doctor"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(1, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(container.DataItem("Slno"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(2, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(container.DataItem("cspan"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(3, System.Web.HttpUtility.HtmlEncode(System.Convert.ToString(container.DataItem("Doctor"), CultureInfo.CurrentCulture)))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()> _
