@@ -1,8 +1,8 @@
 Imports System.Globalization
 
 ''' <summary>
-''' The grid builders' rules (src/IP_IPCreditNote.2.aspx.vb, IP_IPCreditNote.3.aspx.vb,
-''' ipcreditnote.3.aspx.vb, ipcreditnote.4.aspx.vb): which bill lines are kept, their net and
+''' The grid builders' rules (src/IP_IPCreditNote.RoomRentAndServices.aspx.vb, .GeneralBillAndSurgery,
+''' .VisitAndPharmacy and .SurgeryProcedures): which bill lines are kept, their net and
 ''' balance after earlier credit notes, header rows and numbering, with the worked examples of
 ''' the comments; each seen as the grid a loaded bill shows.
 ''' </summary>
