@@ -1,7 +1,7 @@
 ''' <summary>
 ''' GenBtn_Click's split of the refund into what the patient is paid back (patient payable) and
 ''' what goes back to the customer's account (credit), for credit bills; the cash bill's split is
-''' J4's. Every bill refunds an insured line of 1000 (co-pay 10%) and an uninsured line of 200.
+''' ScreenTests'. Every bill refunds an insured line of 1000 (co-pay 10%) and an uninsured line of 200.
 ''' </summary>
 Public Class GenerateRuleTests
 

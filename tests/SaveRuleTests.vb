@@ -1,7 +1,7 @@
 ''' <summary>
 ''' saveserverbtn_Click's rows of a credit note: each category's split between patient and
-''' customer, the card payment's details, and a save the database refuses. (A plain cash save is
-''' J5's.)
+''' customer, the card payment's details, and a save the database refuses. (A plain cash save is in
+''' ScreenTests.)
 ''' </summary>
 Public Class SaveRuleTests
 

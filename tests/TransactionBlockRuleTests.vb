@@ -3,7 +3,7 @@ Imports System.Globalization
 ''' <summary>
 ''' The transaction block on a loaded bill: one session holds it; its own holder may load the
 ''' bill again; loading another bill, or a bill that is not found, lets go of the one held.
-''' (Refusal to another session is J3's, release and reset J9's, release on save J5's.)
+''' (Refusal to another session, release and reset, and release on save are in ScreenTests.)
 ''' </summary>
 Public Class TransactionBlockRuleTests
 

@@ -211,7 +211,7 @@ Public Class Screen
         body.Append(HttpUtility.UrlEncode(name)).Append("="c).Append(HttpUtility.UrlEncode(If(value, "")))
     End Sub
 
-    Private Shared Function ReadBody(answer As HttpWebResponse) As String
+    Friend Shared Function ReadBody(answer As HttpWebResponse) As String
         Using reader As New StreamReader(answer.GetResponseStream(), Encoding.UTF8)
             Return reader.ReadToEnd()
         End Using

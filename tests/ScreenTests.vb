@@ -1,24 +1,27 @@
 Imports System.Globalization
-Imports System.IO
 Imports System.Net
 Imports System.Text.RegularExpressions
 
-''' <summary>One test per job of shared/DESIGN.md (J1-J10), through the running program.</summary>
-Public Class JobTests
+''' <summary>
+''' What a cashier does on the screen, each through the running program: open it, be sent to sign in,
+''' load a bill, generate, save, search, view and cancel a credit note, release and reset, and ask for
+''' a pay mode's swipe machine.
+''' </summary>
+Public Class ScreenTests
 
     Private Shared ReadOnly Today As String = Date.Today.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
 
     <Fact>
-    Public Sub J1_OpeningTheScreenShowsTheSettingsTheListsAndTodaysCreditNotes()
+    Public Sub OpeningTheScreenShowsTheSettingsTheListsAndTodaysCreditNotes()
         Dim id As Integer = Db.NextId()
-        Dim user As String = "J1U" & id
-        Db.Execute("insert into insurance (in_code, inc_desc) values (@c, @n)", "c", "J1I" & id, "n", "J1 Insurer " & id)
-        Db.Execute("insert into customer (cu_code, cuc_name) values (@c, @n)", "c", "J1C" & id, "n", "J1 Customer " & id)
-        Db.Execute("insert into swipemachine (sw_code, swc_desc, bk_code, swc_paymode) values (@s, @n, 'BKJ1', 'CARD')", "s", "J1S" & id, "n", "J1 Machine " & id)
-        Db.Execute("insert into discauthority (da_code, dac_desc, us_code) values (@a, @n, @u)", "a", "J1A" & id, "n", "J1 Authority " & id, "u", user)
+        Dim user As String = "OpenU" & id
+        Db.Execute("insert into insurance (in_code, inc_desc) values (@c, @n)", "c", "OpenI" & id, "n", "Open Insurer " & id)
+        Db.Execute("insert into customer (cu_code, cuc_name) values (@c, @n)", "c", "OpenC" & id, "n", "Open Customer " & id)
+        Db.Execute("insert into swipemachine (sw_code, swc_desc, bk_code, swc_paymode) values (@s, @n, 'BKOpen', 'CARD')", "s", "OpenS" & id, "n", "Open Machine " & id)
+        Db.Execute("insert into discauthority (da_code, dac_desc, us_code) values (@a, @n, @u)", "a", "OpenA" & id, "n", "Open Authority " & id, "u", user)
         Dim bill As New Bill()
-        bill.AddNote(riNo:="J1T" & id, noteDate:=Date.Today)
-        bill.AddNote(riNo:="J1Y" & id, noteDate:=Date.Today.AddDays(-1))
+        bill.AddNote(riNo:="OpenT" & id, noteDate:=Date.Today)
+        bill.AddNote(riNo:="OpenY" & id, noteDate:=Date.Today.AddDays(-1))
 
         Dim page As Screen = Screen.SignIn(user)
 
@@ -27,18 +30,18 @@ Public Class JobTests
         Assert.Equal("Y", page.Value("hdnUserShift"))
         Assert.Equal(Today, page.Value("txtdisdate"))
         Assert.Equal(Today, page.Value("Srchbilldate"))
-        Assert.Contains(New KeyValuePair(Of String, String)("J1I" & id, "J1 Insurer " & id), FormField.Options(page.Html, "cmbinsr"))
-        Assert.Contains(New KeyValuePair(Of String, String)("J1C" & id, "J1 Customer " & id), FormField.Options(page.Html, "cmbcust"))
+        Assert.Contains(New KeyValuePair(Of String, String)("OpenI" & id, "Open Insurer " & id), FormField.Options(page.Html, "cmbinsr"))
+        Assert.Contains(New KeyValuePair(Of String, String)("OpenC" & id, "Open Customer " & id), FormField.Options(page.Html, "cmbcust"))
         Assert.Equal("", page.Value("cmbinsr"))
-        Assert.Contains(New KeyValuePair(Of String, String)("BKJ1,J1S" & id, "J1 Machine " & id), FormField.Options(page.Html, "ddlSwipePOP"))
-        Assert.Equal({"0", "J1A" & id}, FormField.Options(page.Html, "DdlAuthority").Select(Function(o) o.Key).ToArray())
+        Assert.Contains(New KeyValuePair(Of String, String)("BKOpen,OpenS" & id, "Open Machine " & id), FormField.Options(page.Html, "ddlSwipePOP"))
+        Assert.Equal({"0", "OpenA" & id}, FormField.Options(page.Html, "DdlAuthority").Select(Function(o) o.Key).ToArray())
         Dim listed As List(Of String) = page.Labels("srchcrnoteno")
-        Assert.Contains("J1T" & id, listed)
-        Assert.DoesNotContain("J1Y" & id, listed)
+        Assert.Contains("OpenT" & id, listed)
+        Assert.DoesNotContain("OpenY" & id, listed)
     End Sub
 
     <Fact>
-    Public Sub J2_WithoutASessionTheScreenSendsTheBrowserToSignIn()
+    Public Sub WithoutASessionTheScreenSendsTheBrowserToSignIn()
         Using answer As HttpWebResponse = New Screen().Peek()
             Assert.Equal(HttpStatusCode.Found, answer.StatusCode)
             Assert.Equal("/SignIn.ashx", New Uri(New Uri(Site.BaseUrl), answer.Headers("Location")).AbsolutePath)
@@ -46,7 +49,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J3_LoadingABillShowsThePatientTheGridsAndTheNextReferenceAndLocksTheBill()
+    Public Sub LoadingABillShowsThePatientTheGridsAndTheNextReferenceAndLocksTheBill()
         Dim bill As New Bill()
         Dim ward As String = Category("Ward")
         bill.AddRoom(ward, 2, 1000)
@@ -91,7 +94,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J3_LoadingRefusesAnEmptyNumberAnUnknownBillAnUnpaidBillAndABillInUse()
+    Public Sub LoadingRefusesAnEmptyNumberAnUnknownBillAnUnpaidBillAndABillInUse()
         Dim unpaid As New Bill(unpaid:=250)
         Dim inUse As New Bill()
         Dim page As Screen = Screen.SignIn()
@@ -119,7 +122,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J4_GenerateSumsTheRefundPerCategoryAndWorksOutTheTotalsAndThePatientPayable()
+    Public Sub GenerateSumsTheRefundPerCategoryAndWorksOutTheTotalsAndThePatientPayable()
         Dim bill As New Bill()
         Dim room As String = Category("Ward " & bill.Id)
         bill.AddRoom(room, 2, 1000, disPer:=10, disAmt:=200)
@@ -152,7 +155,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J4_GenerateWithNothingEnteredSaysThereIsNothingToRefund()
+    Public Sub GenerateWithNothingEnteredSaysThereIsNothingToRefund()
         Dim bill As New Bill()
         bill.AddRoom(Category("Ward"), 2, 1000)
         Dim page As Screen = Screen.SignIn()
@@ -165,7 +168,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J5_SaveStoresTheCreditNoteReleasesTheBillAndLowersItsBalance()
+    Public Sub SaveStoresTheCreditNoteReleasesTheBillAndLowersItsBalance()
         OpenShift("U1")
         Dim bill As New Bill()
         Dim ward As String = Category("Ward")
@@ -205,7 +208,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J5_SaveWithoutAnOpenCashShiftIsRefused()
+    Public Sub SaveWithoutAnOpenCashShiftIsRefused()
         Dim user As String = "NS" & Db.NextId()
         Dim bill As New Bill()
         bill.AddRoom(Category("Ward"), 1, 700)
@@ -221,7 +224,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J6_EachSearchFilterNarrowsTheListAndACancelledNoteIsMarked()
+    Public Sub EachSearchFilterNarrowsTheListAndACancelledNoteIsMarked()
         Dim insured As New Bill(cacr:="R", scheme:="SILVER")
         Dim plain As New Bill()
         Dim first As String = "A" & insured.Id.ToString("00000")
@@ -258,7 +261,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub J7_ASavedCreditNoteOpensFromItsQueryStringWithItsLinesLocked()
+    Public Sub ASavedCreditNoteOpensFromItsQueryStringWithItsLinesLocked()
         Dim bill As New Bill()
         Dim ward As String = Category("Ward " & bill.Id)
         Dim room As String = bill.AddRoom(ward, 2, 500)
@@ -287,7 +290,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J8_CancelMarksTheCreditNoteCancelledAndASecondCancelIsRefused()
+    Public Sub CancelMarksTheCreditNoteCancelledAndASecondCancelIsRefused()
         Dim bill As New Bill()
         Dim ward As String = Category("Ward")
         Dim room As String = bill.AddRoom(ward, 2, 500)
@@ -311,7 +314,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J8_CancelIsRefusedForANotePostedToFinancialAccountingAndDoneAfterThePostingDate()
+    Public Sub CancelIsRefusedForANotePostedToFinancialAccountingAndDoneAfterThePostingDate()
         Dim bill As New Bill()
         Dim ward As String = Category("Ward")
         Dim room As String = bill.AddRoom(ward, 2, 500)
@@ -352,7 +355,7 @@ Public Class JobTests
     End Function
 
     <Fact>
-    Public Sub J9_ReleaseFreesTheBillForOthersAndResetClearsTheScreen()
+    Public Sub ReleaseFreesTheBillForOthersAndResetClearsTheScreen()
         Dim bill As New Bill()
         bill.AddRoom(Category("Ward"), 1, 800)
         Dim page As Screen = Screen.SignIn()
@@ -377,7 +380,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J10_GetSwipeMachineGivesThePayModesDefaultMachineAndNullWithoutAPayMode()
+    Public Sub GetSwipeMachineGivesThePayModesDefaultMachineAndNullWithoutAPayMode()
         Dim id As Integer = Db.NextId()
         Dim payMode As String = "PM" & id
         Db.Execute("insert into swipemachine (sw_code, swc_desc, bk_code, swc_paymode, swc_default) values (@s, 'Spare', 'BK9', @m, 'N')", "s", "SA" & id, "m", payMode)
@@ -391,9 +394,7 @@ Public Class JobTests
     Private Shared Function CallPageMethod(page As Screen, json As String) As String
         Using answer As HttpWebResponse = page.Send("POST", Screen.PagePath & "/GetSwipeMachine", json, Nothing, "application/json; charset=utf-8")
             Assert.Equal(HttpStatusCode.OK, answer.StatusCode)
-            Using reader As New StreamReader(answer.GetResponseStream())
-                Return reader.ReadToEnd()
-            End Using
+            Return Screen.ReadBody(answer)
         End Using
     End Function
 
