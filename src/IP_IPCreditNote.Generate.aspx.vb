@@ -17,9 +17,6 @@ Partial Class IP_IPCreditNote
 
     Inherits System.Web.UI.Page
 
-#Region "Autoheight"
-
-#End Region
 #Region "Generate refund bill button click"
 
     Protected Sub GenBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -73,9 +70,9 @@ Partial Class IP_IPCreditNote
         firstdt.Columns.Add("splitper")
 
         For v As Integer = 0 To rptroomrent.Items.Count - 1
-            Dim hidroomrentrefval As String = DirectCast(rptroomrent.Items(v).FindControl("roomrenttxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidroomrentrefval <> "" Then
-                If Convert.ToDouble(hidroomrentrefval) <> 0 Then
+            Dim roomrentrefqty As String = DirectCast(rptroomrent.Items(v).FindControl("roomrenttxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If roomrentrefqty <> "" Then
+                If Convert.ToDouble(roomrentrefqty) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
 
@@ -127,12 +124,12 @@ Partial Class IP_IPCreditNote
         Dim lastcatgname As String
         lastcatgname = ""
         For k As Integer = 0 To rptservices.Items.Count - 1
-            Dim hidservicesrefval As String = DirectCast(rptservices.Items(k).FindControl("servicestxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidservicesrefval = "" Then
+            Dim servicesrefqty As String = DirectCast(rptservices.Items(k).FindControl("servicestxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If servicesrefqty = "" Then
                 lastcatgname = DirectCast(rptservices.Items(k).FindControl("servicestblCATG"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
             Else
 
-                If Convert.ToDouble(hidservicesrefval) <> 0 Then
+                If Convert.ToDouble(servicesrefqty) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
                     dtrow("Slno") = cnt
@@ -182,11 +179,11 @@ Partial Class IP_IPCreditNote
         Dim lastvscatgname As String
         lastvscatgname = ""
         For x As Integer = 0 To rptvisit.Items.Count - 1
-            Dim hidvisitrefval As String = DirectCast(rptvisit.Items(x).FindControl("visittxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidvisitrefval = "" Then
+            Dim visitrefqty As String = DirectCast(rptvisit.Items(x).FindControl("visittxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If visitrefqty = "" Then
                 lastvscatgname = DirectCast(rptvisit.Items(x).FindControl("visitblCATG"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
             Else
-                If Convert.ToDouble(hidvisitrefval) <> 0 Then
+                If Convert.ToDouble(visitrefqty) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
 
@@ -233,14 +230,12 @@ Partial Class IP_IPCreditNote
             End If
         Next
 
-        Dim lastgencatgname As String
-        lastgencatgname = ""
         For t As Integer = 0 To rptgeneralbill.Items.Count - 1
-            Dim hidgenbillrefval As String = DirectCast(rptgeneralbill.Items(t).FindControl("genbilltxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidgenbillrefval = "" Then
+            Dim genbillrefqty As String = DirectCast(rptgeneralbill.Items(t).FindControl("genbilltxtREFQ"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If genbillrefqty = "" Then
                 Continue For
             Else
-                If Convert.ToDouble(hidgenbillrefval) <> 0 Then
+                If Convert.ToDouble(genbillrefqty) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
 
@@ -293,14 +288,12 @@ Partial Class IP_IPCreditNote
         Next
 
 
-        Dim lastphycategname As String
-        lastphycategname = ""
         For x As Integer = 0 To rptpharmacy.Items.Count - 1
-            Dim hidphyrefval As String = DirectCast(rptpharmacy.Items(x).FindControl("pharmttxtREFRATE"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidphyrefval = "" Then
+            Dim pharmrefrate As String = DirectCast(rptpharmacy.Items(x).FindControl("pharmttxtREFRATE"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If pharmrefrate = "" Then
                 Continue For
             Else
-                If Convert.ToDouble(hidphyrefval) <> 0 Then
+                If Convert.ToDouble(pharmrefrate) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
                     dtrow("Slno") = cnt
@@ -351,11 +344,11 @@ Partial Class IP_IPCreditNote
         Next
 
         For t As Integer = 0 To rptsurgTop.Items.Count - 1
-            Dim hidsurgeryrefval As String = DirectCast(rptsurgTop.Items(t).FindControl("surgerytxtREFRATE"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidsurgeryrefval = "" Then
+            Dim surgeryrefrate As String = DirectCast(rptsurgTop.Items(t).FindControl("surgerytxtREFRATE"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If surgeryrefrate = "" Then
                 Continue For
             Else
-                If Convert.ToDouble(hidsurgeryrefval) <> 0 Then
+                If Convert.ToDouble(surgeryrefrate) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
 
@@ -410,11 +403,11 @@ Partial Class IP_IPCreditNote
         Next
 
         For t As Integer = 0 To rptsurgBottom.Items.Count - 1
-            Dim hidsurgeryrefval As String = DirectCast(rptsurgBottom.Items(t).FindControl("surgerybuttxtrefqty"), System.Web.UI.HtmlControls.HtmlInputText).Value
-            If hidsurgeryrefval = "" Then
+            Dim surgerybotrefqty As String = DirectCast(rptsurgBottom.Items(t).FindControl("surgerybuttxtrefqty"), System.Web.UI.HtmlControls.HtmlInputText).Value
+            If surgerybotrefqty = "" Then
                 Continue For
             Else
-                If Convert.ToDouble(hidsurgeryrefval) <> 0 Then
+                If Convert.ToDouble(surgerybotrefqty) <> 0 Then
                     Dim dtrow As DataRow
                     dtrow = firstdt.NewRow()
                     dtrow("Slno") = cnt
@@ -491,25 +484,20 @@ Partial Class IP_IPCreditNote
         Dim slno As Integer
         slno = 1
 
-        Dim noninsuredtottaxch_amount As Decimal
-        noninsuredtottaxch_amount = 0
+        Dim insuredtottaxch_amount As Decimal
+        insuredtottaxch_amount = 0
 
-        Dim Grossills_amount As Decimal
-        Grossills_amount = 0
-
-        Dim catgtable As DataView
         Dim distinctcatg As DataTable
 
-        catgtable = firstdt.DefaultView
-        distinctcatg = catgtable.ToTable(True, "CategoryCode")
+        distinctcatg = firstdt.DefaultView.ToTable(True, "CategoryCode")
 
         If distinctcatg.Rows.Count > 0 Then
 
 
             For c As Integer = 0 To distinctcatg.Rows.Count - 1
-                Dim summontgtotal As Decimal = 0
-                Dim summgstdsctotal As Decimal = 0
-                Dim summnetcgtotal As Decimal = 0
+                Dim sumgrosstotal As Decimal = 0
+                Dim sumdiscounttotal As Decimal = 0
+                Dim sumnettotal As Decimal = 0
 
                 Dim sumtottaxtotal As Decimal = 0
                 Dim sumtottaxchtotal As Decimal = 0
@@ -532,9 +520,9 @@ Partial Class IP_IPCreditNote
                 For d As Integer = 0 To firstdt.Rows.Count - 1
                     If firstdt.Rows(d).Item("CategoryCode").ToString() = distinctcatg.Rows(c).Item("CategoryCode").ToString() Then
 
-                        summontgtotal = summontgtotal + Convert.ToDecimal(firstdt.Rows(d).Item("Grossamnt").ToString())
-                        summgstdsctotal = summgstdsctotal + Convert.ToDecimal(firstdt.Rows(d).Item("discount").ToString())
-                        summnetcgtotal = summnetcgtotal + Convert.ToDecimal(firstdt.Rows(d).Item("netamnt").ToString())
+                        sumgrosstotal = sumgrosstotal + Convert.ToDecimal(firstdt.Rows(d).Item("Grossamnt").ToString())
+                        sumdiscounttotal = sumdiscounttotal + Convert.ToDecimal(firstdt.Rows(d).Item("discount").ToString())
+                        sumnettotal = sumnettotal + Convert.ToDecimal(firstdt.Rows(d).Item("netamnt").ToString())
                         sumtottaxtotal = sumtottaxtotal + Convert.ToDouble(firstdt.Rows(d).Item("tottax").ToString())
                         sumtottaxchtotal = sumtottaxchtotal + Convert.ToDouble(firstdt.Rows(d).Item("tottaxch").ToString())
                         sumtottaxcrtotal = sumtottaxcrtotal + Convert.ToDouble(firstdt.Rows(d).Item("tottaxcr").ToString())
@@ -547,12 +535,8 @@ Partial Class IP_IPCreditNote
                         sumsgstchtotal = sumsgstchtotal + Convert.ToDouble(firstdt.Rows(d).Item("sgstch").ToString())
                         sumsgstcrtotal = sumsgstcrtotal + Convert.ToDouble(firstdt.Rows(d).Item("sgstcr").ToString())
                         categoryname = firstdt.Rows(d).Item("Category").ToString()
-                        If (firstdt.Rows(d).Item("rpcscheme").ToString() = "N") Then
-
-                            Grossills_amount = Grossills_amount + Convert.ToDecimal(firstdt.Rows(d).Item("netamnt").ToString())
-                        Else
-                            Grossills_amount = Grossills_amount + 0
-                            noninsuredtottaxch_amount = noninsuredtottaxch_amount + Convert.ToDouble(firstdt.Rows(d).Item("tottaxch").ToString())
+                        If (firstdt.Rows(d).Item("rpcscheme").ToString() <> "N") Then
+                            insuredtottaxch_amount = insuredtottaxch_amount + Convert.ToDouble(firstdt.Rows(d).Item("tottaxch").ToString())
 
                         End If
                         categorycode = firstdt.Rows(d).Item("CategoryCode").ToString()
@@ -565,9 +549,9 @@ Partial Class IP_IPCreditNote
                 dtrow("Slno") = slno
                 dtrow("Category") = categoryname
                 dtrow("CategoryCode") = categorycode
-                dtrow("Grossamnt") = FormatNumber(summontgtotal, decimalCnt, , , TriState.False)
-                dtrow("discount") = summgstdsctotal
-                dtrow("netamnt") = summnetcgtotal
+                dtrow("Grossamnt") = FormatNumber(sumgrosstotal, decimalCnt, , , TriState.False)
+                dtrow("discount") = sumdiscounttotal
+                dtrow("netamnt") = sumnettotal
                 dtrow("tottax") = FormatNumber(sumtottaxtotal, decimalcount)
                 dtrow("tottaxch") = FormatNumber(sumtottaxchtotal, decimalcount)
                 dtrow("tottaxcr") = FormatNumber(sumtottaxcrtotal, decimalcount)
@@ -619,7 +603,7 @@ Partial Class IP_IPCreditNote
                 If hidTopInsslno.Value = "" Then
                     txtpatpay.Value = Convert.ToDouble(noinsured_amount + Convert.ToDecimal(txtcopaymnt.Value)) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount))
                 Else
-                    txtpatpay.Value = Convert.ToDouble(noinsured_amount) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount)) - Convert.ToDouble(noninsuredtottaxch_amount)
+                    txtpatpay.Value = Convert.ToDouble(noinsured_amount) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount)) - Convert.ToDouble(insuredtottaxch_amount)
                 End If
 
 
@@ -632,7 +616,7 @@ Partial Class IP_IPCreditNote
                 txtnoninsured.Value = FormatNumber(0, decimalCnt, , , TriState.False)
             End If
         ElseIf txttype.Value = "Cash" Then
-            txtpatpay.Value = Convert.ToDouble(noinsured_amount) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount)) - Convert.ToDouble(noninsuredtottaxch_amount)
+            txtpatpay.Value = Convert.ToDouble(noinsured_amount) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount)) - Convert.ToDouble(insuredtottaxch_amount)
             txtcopaymnt.Value = FormatNumber(0, decimalCnt, , , TriState.False)
             txtcramnt.Value = FormatNumber(0, decimalCnt, , , TriState.False)
             txtnoninsured.Value = FormatNumber(noinsured_amount, decimalCnt, , , TriState.False)
@@ -654,7 +638,7 @@ Partial Class IP_IPCreditNote
 
         If hidTopInsslno.Value <> "" Then
             txtTopupamt.Value = txtcopaymnt.Value
-            txtTopupCredit.Value = CDbl(txtcopaymnt.Value) + Convert.ToDouble(noninsuredtottaxch_amount)
+            txtTopupCredit.Value = CDbl(txtcopaymnt.Value) + Convert.ToDouble(insuredtottaxch_amount)
         End If
         _genFun.RunScript(Me, " $('#btnsearchcreditnote').css({'pointer-events':'none','opacity':'0.5'});", True)
         _genFun.RunScript(Me, "Tabsettings();", True)
