@@ -11,7 +11,6 @@ Partial Class IP_IPCreditNote
 
     Protected Sub Page_Load(sender As Object, e As EventArgs)
         Dim Hospset As New HospitalSettingsDto
-        Dim Hospital As New HospitalDto
         Dim Hosp As New HospitalBLL
         Dim htab As New Cylaza.Mediware.CAS.Core.Criteria
         Dim settingsBLL As New SettingsBLL
@@ -20,15 +19,11 @@ Partial Class IP_IPCreditNote
 
         Dim _GHospital As New Cylaza.Mediware.CAS.Core.HospitalDto
         _GHospital = Hosp.Retrieve(htab).ElementAtOrDefault(0)
-        decimalCnt = Convert.ToInt32(Convert.ToDecimal(_GHospital.HospitalDecimal))
+        decimalCnt = _GHospital.HospitalDecimal
         decimalcount = decimalCnt
-
-        Dim taxReq As String
 
         Dim GSTDT As New DataTable
         GSTDT = New HospitalBLL().GetTaxSettings(CStr(Session("HoCode")))
-        Dim gstapl As String = GSTDT.Rows(0).Item("MHC_GST").ToString()
-        Dim taxNet As String = GSTDT.Rows(0).Item("MHC_TAXONNET").ToString()
         hidTax.Value = GSTDT.Rows(0).Item("MHC_GST").ToString()
         hdnUserShift.Value = GSTDT.Rows(0).Item("MHC_USERCASHSHIFT") & ""
         If hidTax.Value = "V" Or hidTax.Value = "Y" Then
@@ -55,22 +50,22 @@ Partial Class IP_IPCreditNote
             Customer = crobj.GetCustomer()
 
             cmbinsr.DataSource = insurance
-            cmbinsr.DataTextField = insurance.Columns("INC_DESC").ToString()
-            cmbinsr.DataValueField = insurance.Columns("IN_CODE").ToString()
+            cmbinsr.DataTextField = "INC_DESC"
+            cmbinsr.DataValueField = "IN_CODE"
 
             cmbinsr.DataBind()
             cmbinsr.Items.Add("")
             cmbinsr.Value = ""
             cmbcust.DataSource = Customer
-            cmbcust.DataTextField = Customer.Columns("CUC_NAME").ToString()
-            cmbcust.DataValueField = Customer.Columns("CU_CODE").ToString()
+            cmbcust.DataTextField = "CUC_NAME"
+            cmbcust.DataValueField = "CU_CODE"
             cmbcust.DataBind()
             cmbcust.Items.Add("")
             cmbcust.Value = ""
 
             If Request("rislno") <> "" And Request("dmslno") <> "" Then
                 Dim Dtload As DataTable
-                Dtload = crobj.FetchDisBillDetails(Request("dmslno").ToString())
+                Dtload = crobj.FetchDisBillDetails(Request("dmslno"))
                 Dim strAppend As String = ""
                 strAppend = strAppend + "and disbillmast.DM_NO like '%" + Replace(Request("dmno"), "'", "''") + "%'"
 
@@ -194,7 +189,6 @@ Partial Class IP_IPCreditNote
     Protected Sub txtbillnoserver_Click(sender As Object, e As EventArgs)
         Try
 
-            Dim _Cbill As New IPCreditNoteDto
             Dim dtbillDate As DateTime
             If txtbillno.Value <> "" Then
                 _genFun.ConvertToDate(txtdisdate.Value, dtbillDate, "dd/MM/yyyy")
@@ -220,7 +214,6 @@ Partial Class IP_IPCreditNote
                                 hidcuscode.Value = bill.Rows(0).Item("CU_CODE").ToString()
                                 hiddocode.Value = bill.Rows(0).Item("DO_CODE").ToString()
                                 hidipno.Value = bill.Rows(0).Item("IP_NO").ToString()
-                                Dim taxReq As String
                                 Dim TaxDT As DataTable
                                 TaxDT = New IPAdmissionBLL().GetTaxRequiredParameter(hidipno.Value)
                                 hidTaxReq.Value = TaxDT.Rows(0).Item("taxreq").ToString()
@@ -232,12 +225,12 @@ Partial Class IP_IPCreditNote
                                     hidricscheme.Value = "Y"
                                 End If
 
-                                Dim Bill_link1 As New OPBillBLL
+                                Dim opbill As New OPBillBLL
                                 If bill.Rows(0).Item("Dmc_Copayded_Split").ToString() = "Y" Then
                                     divTopup.Visible = True
                                     hidTopInsslno.Value = bill.Rows(0).Item("Dmc_Copayded_Insslno").ToString
                                     Dim TopDt As New DataTable
-                                    TopDt = Bill_link1.Gettopupcust(hidTopInsslno.Value, CStr(Session("HoCode")))
+                                    TopDt = opbill.Gettopupcust(hidTopInsslno.Value, CStr(Session("HoCode")))
                                     If TopDt.Rows.Count > 0 Then
                                         Dim topname As String = TopDt.Rows(0).Item("CUC_NAME").ToString
                                         Dim topcode As String = TopDt.Rows(0).Item("CU_CODE").ToString
@@ -263,9 +256,9 @@ Partial Class IP_IPCreditNote
 
                                 txtrefdate.Value = _genFun.GetDateString(DateTime.Now, "dd/MM/yyyy")
 
-                                Dim dt6 As DataTable
-                                dt6 = crobj.GET_RICSLNO(Session("HoCode").ToString())
-                                hidricslno.Value = dt6.Rows(0).Item("RICSLNO").ToString
+                                Dim Ricslnodt As DataTable
+                                Ricslnodt = crobj.GET_RICSLNO(Session("HoCode").ToString())
+                                hidricslno.Value = Ricslnodt.Rows(0).Item("RICSLNO").ToString
                                 'patient
                                 txtptname.Value = bill.Rows(0).Item("PTC_PTNAME").ToString()
                                 txtptno.Value = bill.Rows(0).Item("PT_NO").ToString()
@@ -397,17 +390,16 @@ Partial Class IP_IPCreditNote
         resetcontrols()
     End Sub
     Public Sub InsertTransactionBlock()
-        Dim ObjIPCreditNote As New IPcreditnoteBLL
-        Dim CancelDto As New IPCreditNoteDto
-        CancelDto.trc_pkslno = hiddmcslno.Value.Trim()
-        CancelDto.trc_MACHINE = _genFun.GetClientIPAddress()
-        CancelDto.trc_EDUSCODE = Session("UserCode").ToString()
-        CancelDto.trc_OSUSER = ""
-        CancelDto.trn_orasid = ""
-        CancelDto.trn_oraserial = ""
-        CancelDto.trc_websessionid = Session.SessionID
-        CancelDto.trn_screen = "CNGN"
-        Dim Flag As Boolean = crobj.InsertTransactionBlock(CancelDto)
+        Dim blockDto As New IPCreditNoteDto
+        blockDto.trc_pkslno = hiddmcslno.Value.Trim()
+        blockDto.trc_MACHINE = _genFun.GetClientIPAddress()
+        blockDto.trc_EDUSCODE = Session("UserCode").ToString()
+        blockDto.trc_OSUSER = ""
+        blockDto.trn_orasid = ""
+        blockDto.trn_oraserial = ""
+        blockDto.trc_websessionid = Session.SessionID
+        blockDto.trn_screen = "CNGN"
+        Dim Flag As Boolean = crobj.InsertTransactionBlock(blockDto)
         If Flag = True Then
             hidtransblockflag.Value = "1"
         Else
@@ -416,13 +408,13 @@ Partial Class IP_IPCreditNote
     End Sub
     Public Sub RemoveTransactionBlock()
         Dim ObjIPCreditNote As New IPcreditnoteBLL
-        Dim CancelDto As New IPCreditNoteDto
-        CancelDto.trc_pkslno = hiddmcslno.Value.Trim()
-        CancelDto.trc_MACHINE = _genFun.GetClientIPAddress()
-        CancelDto.trc_EDUSCODE = Session("UserCode").ToString()
-        CancelDto.trc_websessionid = Session.SessionID
-        CancelDto.trn_screen = "CNGN"
-        Dim Flag As Boolean = ObjIPCreditNote.RemoveTransactionBlock(CancelDto)
+        Dim blockDto As New IPCreditNoteDto
+        blockDto.trc_pkslno = hiddmcslno.Value.Trim()
+        blockDto.trc_MACHINE = _genFun.GetClientIPAddress()
+        blockDto.trc_EDUSCODE = Session("UserCode").ToString()
+        blockDto.trc_websessionid = Session.SessionID
+        blockDto.trn_screen = "CNGN"
+        Dim Flag As Boolean = ObjIPCreditNote.RemoveTransactionBlock(blockDto)
         If Flag = True Then
             hidtransblockflag.Value = "0"
         Else
