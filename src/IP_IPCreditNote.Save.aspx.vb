@@ -6,7 +6,7 @@ Imports Cylaza.Mediware.CAS.Core
 
 Partial Class IP_IPCreditNote
 
-    Inherits System.Web.UI.Page 'System.Web.UI.Page
+    Inherits System.Web.UI.Page
 
 #Region "Button Click"
 
@@ -47,16 +47,14 @@ Partial Class IP_IPCreditNote
         paramdto.RIC_CCAUTHCODE = txtauthcodePOP.Value
         paramdto.RIC_CHQNO = txtchqnoPOP.Value
         paramdto.RIC_FINYEAR = crobj.GET_FINYEAR().Rows(0)("FINYEAR").ToString
-        paramdto.RIC_REMARKS = txtremarks.Value.ToString.Replace("'", "''")
+        paramdto.RIC_REMARKS = txtremarks.Value.Replace("'", "''")
 
         If txtcreditPOP.Value <> FormatNumber(0, hidDecimalcount.Value) Then
             paramdto.SW_CODE = ddlSwipePOP.SelectedValue
-            Dim iPTypeTemp As String() = ddlSwipePOP.SelectedValue.ToString().Split(",")
-            Dim paytype As String = iPTypeTemp(0)
-            Dim billtype As String = If(iPTypeTemp.Length > 1, iPTypeTemp(1), Nothing)
-            If iPTypeTemp.Length > 1 Then
-                paramdto.BKC_CODE = iPTypeTemp(0)
-                paramdto.SW_CODE = iPTypeTemp(1)
+            Dim swipeParts As String() = ddlSwipePOP.SelectedValue.Split(",")
+            If swipeParts.Length > 1 Then
+                paramdto.BKC_CODE = swipeParts(0)
+                paramdto.SW_CODE = swipeParts(1)
             Else
                 paramdto.BKC_CODE = Nothing
                 paramdto.SW_CODE = Nothing
@@ -156,7 +154,7 @@ Partial Class IP_IPCreditNote
             Dim surgerytopdis As Decimal = 0
 
             Dim totgross As Decimal = 0
-            Dim toddiscount As Decimal = 0
+            Dim totdiscount As Decimal = 0
             Dim totnetamt As Decimal = 0
             Dim totorgamnt As Decimal = 0
             Dim Category As String = ""
@@ -176,7 +174,7 @@ Partial Class IP_IPCreditNote
             For frst = 0 To firstdt.Rows.Count - 1
                 If firstdt.Rows(frst).Item("CategoryCode").ToString = summarydt.Rows(cntsec).Item("CategoryCode").ToString Then
                     totnetamt = totnetamt + System.Convert.ToDecimal(firstdt.Rows(frst).Item("netamnt").ToString)
-                    toddiscount = toddiscount + System.Convert.ToDecimal(firstdt.Rows(frst).Item("discount").ToString)
+                    totdiscount = totdiscount + System.Convert.ToDecimal(firstdt.Rows(frst).Item("discount").ToString)
                     totgross = totgross + System.Convert.ToDecimal(firstdt.Rows(frst).Item("Grossamnt").ToString)
                     totorgamnt = totorgamnt + (System.Convert.ToDecimal(firstdt.Rows(frst).Item("RIN_RATE").ToString) * System.Convert.ToDecimal(firstdt.Rows(frst).Item("RIN_QTY").ToString))
                     tottaxpc += System.Convert.ToDouble(firstdt.Rows(frst).Item("tottax").ToString)
@@ -196,22 +194,22 @@ Partial Class IP_IPCreditNote
 
                     If firstdt.Rows(frst).Item("rictype").ToString = "ROM" Then
                         roomgross = totorgamnt
-                        roomdis = toddiscount
+                        roomdis = totdiscount
                     ElseIf firstdt.Rows(frst).Item("rictype").ToString = "SVR" Then
                         servicegross = totorgamnt
-                        servicedis = toddiscount
+                        servicedis = totdiscount
                     ElseIf firstdt.Rows(frst).Item("rictype").ToString = "IPV" Then
                         visitgrosorg = totorgamnt
-                        visitdisorg = toddiscount
+                        visitdisorg = totdiscount
                     ElseIf firstdt.Rows(frst).Item("rictype").ToString = "BIL" Then
                         generalgross = totorgamnt
-                        generaldis = toddiscount
+                        generaldis = totdiscount
                     ElseIf firstdt.Rows(frst).Item("rictype").ToString = "PHY" Then
                         Pharmagross = totnetamt
-                        Pharmadisamt = toddiscount
+                        Pharmadisamt = totdiscount
                     ElseIf firstdt.Rows(frst).Item("rictype").ToString = "SUG" Then
                         surgerytopgross = totorgamnt
-                        surgerytopdis = toddiscount
+                        surgerytopdis = totdiscount
                     End If
 
 
@@ -232,7 +230,7 @@ Partial Class IP_IPCreditNote
             paramdtodetl.RIN_BILLDIS = generaldis
 
             paramdtodetl.RIN_CREDIT = totnetamt - copayamnt
-            paramdtodetl.RIN_DISCOUNT = toddiscount
+            paramdtodetl.RIN_DISCOUNT = totdiscount
             paramdtodetl.RIN_GROSS = totorgamnt
 
             paramdtodetl.RIN_NETAMT = totnetamt
@@ -281,8 +279,7 @@ Partial Class IP_IPCreditNote
             detlitmdto.DMC_SLNO = hiddmcslno.Value
 
             If firstdt.Rows(cntsec).Item("rictype").ToString = "SUG" Then
-                Dim doctordto As String = firstdt.Rows(cntsec).Item("srdocode").ToString
-                detlitmdto.DO_CODE = doctordto
+                detlitmdto.DO_CODE = firstdt.Rows(cntsec).Item("srdocode").ToString
             Else
                 detlitmdto.DO_CODE = hiddocode.Value
             End If
@@ -326,7 +323,7 @@ Partial Class IP_IPCreditNote
             If firstdt.Rows(cntsec).Item("rpcscheme").ToString = "N" Then
                 noninsured = System.Convert.ToDouble(firstdt.Rows(cntsec).Item("netamnt"))
             Else
-                noninsured = "0.00"
+                noninsured = 0
             End If
             detlitmdto.RIN_PTPAYABLE = noninsured + System.Convert.ToDecimal(firstdt.Rows(cntsec).Item("RIN_COPAYMENT").ToString)
             detlitmdto.RIN_QTY = firstdt.Rows(cntsec).Item("RIN_QTY").ToString

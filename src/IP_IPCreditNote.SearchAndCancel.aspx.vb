@@ -70,8 +70,8 @@ Partial Public Class IP_IPCreditNote
         End If
         If Srchbillno.Value <> "" Then Condition = Condition & "And Iprefundmast.Ri_No Like '%" & Srchbillno.Value.Replace("'", "") & "%' "
         If Srchptno.Value <> "" Then
-            Dim _IPBill As New PatientBLL
-            Srchptno.Value = _IPBill.PatientNumberConvert(Srchptno.Value.Trim())
+            Dim patientBLL As New PatientBLL
+            Srchptno.Value = patientBLL.PatientNumberConvert(Srchptno.Value.Trim())
             Condition = Condition & "And Disbillmast.Pt_No Like '%" & Srchptno.Value.Replace("'", "") & "%' "
         End If
         If Srchptname.Value <> "" Then Condition = Condition & "And Upper(Ipadmiss.Ptc_Ptname) Like '%" & Srchptname.Value.Replace("'", "''").ToUpper() & "%' "
@@ -90,17 +90,17 @@ Partial Public Class IP_IPCreditNote
     End Sub
 
     Protected Sub delebtcreditnote_Click(sender As Object, e As EventArgs)
-        Dim errmsg As String = ""
+        Dim cancelResult As String = ""
 
         Dim totalamount As Decimal = Math.Round(Convert.ToDecimal(roomrentTOTNETAMNT.Value) + Convert.ToDecimal(servicesTOTNETAMNT.Value) + Convert.ToDecimal(visitTOTNETAMNT.Value) +
                                         Convert.ToDecimal(surgtopTOTNETAMNT.Value) + Convert.ToDecimal(surgbtmTOTNETAMNT.Value) + Convert.ToDecimal(generalTOTNETAMNT.Value) + Convert.ToDecimal(pharmTOTNETAMNT.Value), decimalcount)
         If hidCancelFlag.Value.Trim() = "Cancelled" Then
             _genFun.RunScript(Me, "ShowError('Warning','Bill already cancelled');", False)
         Else
-            Dim Blockposteddata1 As String = crobj.Blockposteddata(Session("HoCode").ToString())
+            Dim blockPostedData As String = crobj.Blockposteddata(Session("HoCode").ToString())
             Dim ipposteddtltab As DataTable = billBLL.GetAccountPostDetails(Session("HoCode").ToString())
-            If Blockposteddata1 = "Y" Then
-                Dim dtadmindat As DateTime = New DateTime
+            If blockPostedData = "Y" Then
+                Dim dtdisdate As DateTime = New DateTime
                 Dim dtcomppostdat As DateTime = New DateTime
                 Dim Compdate As String = ""
 
@@ -111,20 +111,20 @@ Partial Public Class IP_IPCreditNote
                         Compdate = ipposteddtltab.Rows(0).Item("POD_DATE").ToString()
                     End If
                 End If
-                _genFun.ConvertToDate(txtdisdate.Value.Trim(), dtadmindat, "dd/MM/yyyy")
+                _genFun.ConvertToDate(txtdisdate.Value.Trim(), dtdisdate, "dd/MM/yyyy")
                 _genFun.ConvertToDate(Compdate, dtcomppostdat, "dd/MM/yyyy")
-                If dtadmindat <= dtcomppostdat Then
+                If dtdisdate <= dtcomppostdat Then
                     _genFun.RunScript(Me, "ShowError('Warning','Cannot cancel bill already posted into FA');", False)
                 Else
-                    errmsg = crobj.Billcancel(hidselricslno.Value.Trim(), txtptno.Value.Trim(), Session("UserCode").ToString(), hfreason.Value.Trim(), hidcuscode.Value, txttype.Value, totalamount, txtbillno.Value)
+                    cancelResult = crobj.Billcancel(hidselricslno.Value.Trim(), txtptno.Value.Trim(), Session("UserCode").ToString(), hfreason.Value.Trim(), hidcuscode.Value, txttype.Value, totalamount, txtbillno.Value)
                 End If
             Else
-                errmsg = crobj.Billcancel(hidselricslno.Value, txtptno.Value.Trim(), Session("UserCode").ToString(), hfreason.Value.Trim(), hidcuscode.Value, txttype.Value, totalamount, txtbillno.Value)
+                cancelResult = crobj.Billcancel(hidselricslno.Value, txtptno.Value.Trim(), Session("UserCode").ToString(), hfreason.Value.Trim(), hidcuscode.Value, txttype.Value, totalamount, txtbillno.Value)
             End If
-            If errmsg = "1" Then
+            If cancelResult = "1" Then
                 _genFun.RunScript(Me, "ShowError('Info','Data deleted successfully');", True)
                 _genFun.RunScript(Me, "$('#lblcancel').show();", True)
-            ElseIf errmsg <> "" Then
+            ElseIf cancelResult <> "" Then
                 _genFun.RunScript(Me, "ShowError('Error','Failed to delete data');", True)
             End If
             _genFun.RunScript(Me, "$('#btnGendiv').hide();$('#btnSavediv').hide();$('#btnCanceldiv').hide();$('#btnCancel').hide();", True)
