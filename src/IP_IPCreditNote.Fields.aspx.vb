@@ -1074,12 +1074,12 @@ Partial Public Class IP_IPCreditNote
     ''' <summary>
     ''' Created per request, under the same rule as crobj above.
     ''' </summary>
-    Private _GBill As New PharmacyBLL
+    Private pharmacyBLL As New PharmacyBLL
     ''' <summary>
     ''' Because this field is Shared, there is one value per application domain, not one per page or
-    ''' per user. Every request from every user reads and writes the same amount. It is not cleared
-    ''' when a new request starts. It keeps whatever was last assigned until the application domain
-    ''' unloads, so a read returns the last value written by any request. It is also the only
+    ''' per user. Every request from every user reads and writes the same amount. Page_Load sets it
+    ''' back to 0 at the start of each request, and GenBtn_Click adds up the uninsured refund in
+    ''' it. It is also the only
     ''' Decimal among these amount fields, while the section copay fields below are Double.
     ''' </summary>
     Public Shared noinsured_amount As Decimal
@@ -1095,9 +1095,8 @@ Partial Public Class IP_IPCreditNote
     ''' </summary>
     Dim billBLL As New Cylaza.Mediware.CAS.Domain.BillingBLL
     ''' <summary>
-    ''' An Integer that is zero at the start of every request until assigned. Page_Load copies the
-    ''' hospital's decimal places into it from decimalCnt further down, so the rounding and
-    ''' formatting that read this field use the same count as those that read decimalCnt.
+    ''' The hospital's decimal places, set in Page_Load. An Integer that is zero at the start of
+    ''' every request until assigned.
     ''' </summary>
     Private decimalcount As Integer
     ''' <summary>
@@ -1137,11 +1136,6 @@ Partial Public Class IP_IPCreditNote
     ''' Figure for the bottom surgery grid. Zero until assigned in the current request.
     ''' </summary>
     Dim surgeryBottomCopay As Double
-    ''' <summary>
-    ''' The hospital's decimal places, set in Page_Load, which also copies it into decimalcount
-    ''' above. Both are Integer fields that start at 0 on each request.
-    ''' </summary>
-    Private decimalCnt As Integer
     ''' <summary>
     ''' Starts as Nothing on every request, like dt. A table filled here during one postback is gone
     ''' on the next unless it is filled again.

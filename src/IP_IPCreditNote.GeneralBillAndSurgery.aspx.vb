@@ -11,11 +11,10 @@ Partial Class IP_IPCreditNote
     ''' </summary>
     Function genbillfunc(ByVal dmcslno As String) As DataTable
         Dim gen As New DataTable
-        Dim strgen As Integer = 0
+        Dim billIndex As Integer = 0
         Dim dtgen, dtgroup As DataTable
 
         dtgen = crobj.FetchGenbillDetails(dmcslno)
-        Dim fillcriteria As String = "and nvl(billmast.bmc_cancel,'N')= 'N' "
 
         ' Distinct bill numbers set the group order. Each outer pass then scans every fetched row
         ' for that bill.
@@ -64,13 +63,13 @@ Partial Class IP_IPCreditNote
             ' Item numbering runs on across all bills. Header rows do not take a number.
             Dim j As Integer = 1
 
-            For strgen = 0 To dtgroup.Rows.Count - 1
+            For billIndex = 0 To dtgroup.Rows.Count - 1
                 ' Ensures each bill gets at most one header row. It is added only when that bill
                 ' has at least one qualifying item, so a bill whose items are all used up shows
                 ' nothing.
-                Dim strgen1 As Integer = 0
+                Dim headerAdded As Integer = 0
                 For i = 0 To dtgen.Rows.Count - 1
-                    If dtgen.Rows(i)("BM_NO").ToString = dtgroup.Rows(strgen)("BM_NO").ToString Then
+                    If dtgen.Rows(i)("BM_NO").ToString = dtgroup.Rows(billIndex)("BM_NO").ToString Then
                         ' A null refunded quantity counts as 0 in the amount checks and
                         ' calculations.
                         Dim Refqty As Integer
@@ -83,12 +82,12 @@ Partial Class IP_IPCreditNote
                         ' credit-note amount > 0. Example: (5 - 2) * 100 - 30 - 50 = 220, so it is
                         ' kept.
                         If (((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - Convert.ToDouble(dtgen.Rows(i)("BMN_DISAMT").ToString) - Convert.ToDouble(dtgen.Rows(i)("BMN_IPCRNOTEAMT").ToString)) > 0 Then
-                            If strgen1 = 0 Then
+                            If headerAdded = 0 Then
                                 Dim drgen1 As DataRow
                                 drgen1 = gen.NewRow
                                 ' The header takes its date and category from the first qualifying
                                 ' item of the bill.
-                                drgen1("Slno") = "Bill# : " + dtgroup.Rows(strgen)("BM_NO").ToString + " On " + _genFun.GetDateString(CDate(dtgen.Rows(i)("BMD_DATE")), "dd/MM/yyyy")
+                                drgen1("Slno") = "Bill# : " + dtgroup.Rows(billIndex)("BM_NO").ToString + " On " + _genFun.GetDateString(CDate(dtgen.Rows(i)("BMD_DATE")), "dd/MM/yyyy")
                                 drgen1("CategoryCode") = dtgen.Rows(i)("pc_code").ToString
                                 drgen1("Category") = dtgen.Rows(i)("PC_DESC").ToString
                                 ' Header rows are marked by a 13-column span and display "none".
@@ -97,7 +96,7 @@ Partial Class IP_IPCreditNote
                                 drgen1("HStyle") = "font-weight:bold; font-size:14px"
                                 drgen1("display") = "none"
                                 gen.Rows.Add(drgen1)
-                                strgen1 = 1
+                                headerAdded = 1
                             End If
                             Dim dr As DataRow
                             dr = gen.NewRow
@@ -179,7 +178,7 @@ Partial Class IP_IPCreditNote
     ''' </summary>
     Function Surgeryfunctop(ByVal dmcslno As String) As DataTable
         Dim surgery As New DataTable
-        Dim dtsurg, dt As DataTable
+        Dim dtsurg As DataTable
         dtsurg = crobj.FetchSurgeryDetailstop(dmcslno)
 
         ' With no fetched rows the method returns a table with no columns.
@@ -246,11 +245,11 @@ Partial Class IP_IPCreditNote
                 ' With AMT of 0 this Double division gives Infinity or NaN rather than throwing.
                 dtr("DisP") = Convert.ToDouble(dtsurg.Rows(i)("DIS").ToString) / Convert.ToDouble(dtsurg.Rows(i)("AMT").ToString) * 100
                 dtr("NetAmnt") = Convert.ToDouble(dtsurg.Rows(i)("AMT").ToString) - Convert.ToDouble(dtsurg.Rows(i)("DIS").ToString)
-                Dim Ratedet As Double
+                Dim refundedAmount As Double
                 ' The value returned for this category and admission is subtracted from the net
                 ' amount to give Balance. Example: 5000 - 500 - 1000 = 3500.
-                Ratedet = crobj.FetchSurgeryRATEDetailstop(dtsurg.Rows(i)("pccode").ToString, dmcslno, "")
-                dtr("Balance") = Convert.ToDouble(dtsurg.Rows(i)("AMT").ToString) - Convert.ToDouble(dtsurg.Rows(i)("DIS").ToString) - Ratedet
+                refundedAmount = crobj.FetchSurgeryRATEDetailstop(dtsurg.Rows(i)("pccode").ToString, dmcslno, "")
+                dtr("Balance") = Convert.ToDouble(dtsurg.Rows(i)("AMT").ToString) - Convert.ToDouble(dtsurg.Rows(i)("DIS").ToString) - refundedAmount
                 dtr("RefRate") = "0.00"
                 dtr("Discount") = "0.00"
                 dtr("RefNetAmnt") = "0.00"
@@ -288,8 +287,7 @@ Partial Class IP_IPCreditNote
         End If
 
 
-        dt = surgery
-        Return dt
+        Return surgery
     End Function
 
 

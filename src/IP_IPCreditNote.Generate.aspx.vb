@@ -549,7 +549,7 @@ Partial Class IP_IPCreditNote
                 dtrow("Slno") = slno
                 dtrow("Category") = categoryname
                 dtrow("CategoryCode") = categorycode
-                dtrow("Grossamnt") = FormatNumber(sumgrosstotal, decimalCnt, , , TriState.False)
+                dtrow("Grossamnt") = FormatNumber(sumgrosstotal, decimalcount, , , TriState.False)
                 dtrow("discount") = sumdiscounttotal
                 dtrow("netamnt") = sumnettotal
                 dtrow("tottax") = FormatNumber(sumtottaxtotal, decimalcount)
@@ -609,17 +609,17 @@ Partial Class IP_IPCreditNote
 
                 txtcramnt.Value = Math.Round((Convert.ToDouble(Convert.ToDecimal(MainTOTNETAMNT.Value) - noinsured_amount - Convert.ToDecimal(txtcopaymnt.Value)) + CDbl(FormatNumber(hidMainTotTaxCR.Value, decimalcount))), decimalcount)
 
-                txtnoninsured.Value = FormatNumber(noinsured_amount, decimalCnt, , , TriState.False)
+                txtnoninsured.Value = FormatNumber(noinsured_amount, decimalcount, , , TriState.False)
             Else
                 txtpatpay.Value = 0
-                txtcramnt.Value = FormatNumber(Val(txtnetamnt.Value) + Val(txtTotTax.Value), decimalCnt, , , TriState.False)
-                txtnoninsured.Value = FormatNumber(0, decimalCnt, , , TriState.False)
+                txtcramnt.Value = FormatNumber(Val(txtnetamnt.Value) + Val(txtTotTax.Value), decimalcount, , , TriState.False)
+                txtnoninsured.Value = FormatNumber(0, decimalcount, , , TriState.False)
             End If
         ElseIf txttype.Value = "Cash" Then
             txtpatpay.Value = Convert.ToDouble(noinsured_amount) + CDbl(FormatNumber(hidMainTotTaxCH.Value, decimalcount)) - Convert.ToDouble(insuredtottaxch_amount)
-            txtcopaymnt.Value = FormatNumber(0, decimalCnt, , , TriState.False)
-            txtcramnt.Value = FormatNumber(0, decimalCnt, , , TriState.False)
-            txtnoninsured.Value = FormatNumber(noinsured_amount, decimalCnt, , , TriState.False)
+            txtcopaymnt.Value = FormatNumber(0, decimalcount, , , TriState.False)
+            txtcramnt.Value = FormatNumber(0, decimalcount, , , TriState.False)
+            txtnoninsured.Value = FormatNumber(noinsured_amount, decimalcount, , , TriState.False)
         End If
 
         txtpatpayPOP.Value = txtpatpay.Value

@@ -10,7 +10,7 @@ Partial Class IP_IPCreditNote
     Inherits System.Web.UI.Page
 
     Function servicesfuncsearch(ByVal dmcslno As String) As DataTable
-        Dim dtdetail, dtdistinct, dtFinal As DataTable
+        Dim dtdetail, dtdistinct As DataTable
         Dim dtGroup As New DataTable()
 
         dtdetail = crobj.FetchServicesDetailSearch(dmcslno)
@@ -41,13 +41,13 @@ Partial Class IP_IPCreditNote
             dtGroup.Columns.Add("rpcscheme")
             Dim slno As Integer = 1
             For Dct As Integer = 0 To dtdistinct.Rows.Count - 1
-                Dim sNo As Integer = 0
+                Dim headerAdded As Integer = 0
                 For Dtl As Integer = 0 To dtdetail.Rows.Count - 1
                     ' Detail rows are matched to a category by PC_DESC text only, not by PC_CODE.
                     If dtdetail.Rows(Dtl).Item("PC_DESC").ToString = dtdistinct.Rows(Dct).Item("PC_DESC").ToString Then
-                        ' sNo resets for each category, so exactly one header row goes in before
+                        ' headerAdded resets for each category, so exactly one header row goes in before
                         ' that category's first detail row.
-                        If sNo = 0 Then
+                        If headerAdded = 0 Then
                             Dim rgroup As DataRow = dtGroup.NewRow
                             ' On header rows Slno holds the category name, and cspan 13 lets it
                             ' span the whole grid row.
@@ -57,7 +57,7 @@ Partial Class IP_IPCreditNote
                             rgroup("HStyle") = "font-weight:bold; font-size:14px"
                             rgroup("display") = "none"
                             dtGroup.Rows.Add(rgroup)
-                            sNo = 1
+                            headerAdded = 1
                         End If
                         Dim row As DataRow = dtGroup.NewRow
                         ' The serial number runs on across categories rather than restarting per
@@ -99,12 +99,11 @@ Partial Class IP_IPCreditNote
                 Next
             Next
         End If
-        dtFinal = dtGroup
-        Return dtFinal
+        Return dtGroup
     End Function
 
     Function visitfuncsearch(ByVal dmcslno As String) As DataTable
-        Dim dtdetail, dtvisname, dtFinal As DataTable
+        Dim dtdetail, dtvisname As DataTable
         Dim dtGroup As New DataTable()
         dtdetail = crobj.FetchVisitDetailsSearch(dmcslno)
         ' Session("HoCode") must be set, or ToString throws.
@@ -179,8 +178,7 @@ Partial Class IP_IPCreditNote
 
             Next
         End If
-        dtFinal = dtGroup
-        Return dtFinal
+        Return dtGroup
     End Function
 
     ''' <summary>

@@ -23,7 +23,7 @@ Partial Public Class IP_IPCreditNote
         Dim dtb As DataTable
         Dim dr As DataRow
         Dim i As Integer
-        Dim qty As String
+        Dim balance As String
         Dim j As Integer
 
         dtb = crobj.FetchSurgeryDetailsBottom(srslno)
@@ -81,8 +81,8 @@ Partial Public Class IP_IPCreditNote
             ' j counts only kept rows, so Slno has no gaps where fully refunded lines were
             ' skipped.
             For i = 0 To dtb.Rows.Count - 1
-                qty = dtb.Rows(i)("BalAmt").ToString
-                If qty <> "0" Then
+                balance = dtb.Rows(i)("BalAmt").ToString
+                If balance <> "0" Then
                     dr = surgeryTable.NewRow()
 
                     dr("Slno") = j

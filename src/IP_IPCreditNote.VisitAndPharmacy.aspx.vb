@@ -245,16 +245,16 @@ Partial Class IP_IPCreditNote
                     balanceloose = Convert.ToDouble(dtpharmmed.Rows(j)("BDN_lOOSE").ToString()) - Convert.ToDouble(IIf(IsDBNull(dtpharmmed.Rows(j)("BDN_RETLOS")), 0, dtpharmmed.Rows(j)("BDN_RETLOS")))
                     Dim copayamnt As Decimal
                     Dim balanceamnt As Decimal
-                    Dim diocunt As Decimal
+                    Dim discount As Decimal
                     ' With co-payment basis "D" the discount is taken after removing the
                     ' co-payment: qty 2, rate 100, co-pay 10%, disc 5% gives 200 − 20 = 180 and a
                     ' discount of 9. Otherwise the discount is on the full 200, giving 10.
                     If hfcopabased.Value = "D" Then
                         balanceamnt = qty * dtpharmmed.Rows(j)("RATE")
                         copayamnt = balanceamnt * dtpharmmed.Rows(j)("RPN_COPAYMENTPER").ToString() / 100
-                        diocunt = (balanceamnt - copayamnt) * (dtpharmmed.Rows(j)("BMN_DISPER").ToString()) / 100
+                        discount = (balanceamnt - copayamnt) * (dtpharmmed.Rows(j)("BMN_DISPER").ToString()) / 100
                     Else
-                        diocunt = qty * (dtpharmmed.Rows(j)("RATE")) * (dtpharmmed.Rows(j)("BMN_DISPER").ToString()) / 100
+                        discount = qty * (dtpharmmed.Rows(j)("RATE")) * (dtpharmmed.Rows(j)("BMN_DISPER").ToString()) / 100
                     End If
                     ' When BDN_lOOSE is above zero, the remaining loose units are valued
                     ' separately and added to the strip amount.
@@ -262,14 +262,14 @@ Partial Class IP_IPCreditNote
                         ' A loose unit is priced at RATE / itn_breakqty: balanceloose 3, rate 100,
                         ' break qty 10, disc 5% gives 30, a discount of 1.5 and a net of 28.5.
                         Dim DisAmnt As Double = (balanceloose) * ((dtpharmmed.Rows(j)("RATE")) / (dtpharmmed.Rows(j)("itn_breakqty").ToString())) * (dtpharmmed.Rows(j)("BMN_DISPER").ToString()) / 100
-                        Dim lossamount As Double = (balanceloose) * ((dtpharmmed.Rows(j)("RATE")) / (dtpharmmed.Rows(j)("itn_breakqty").ToString())) - DisAmnt
-                        dr("NetAmnt") = (qty * dtpharmmed.Rows(j)("RATE")) - diocunt + (lossamount)
+                        Dim looseamount As Double = (balanceloose) * ((dtpharmmed.Rows(j)("RATE")) / (dtpharmmed.Rows(j)("itn_breakqty").ToString())) - DisAmnt
+                        dr("NetAmnt") = (qty * dtpharmmed.Rows(j)("RATE")) - discount + (looseamount)
                         ' Balance is the net amount less what earlier credit notes already
                         ' returned for this line.
-                        dr("Balance") = (qty * dtpharmmed.Rows(j)("RATE")) - diocunt + (lossamount) - dtpharmmed.Rows(j)("BMN_IPCRNOTEAMT").ToString()
+                        dr("Balance") = (qty * dtpharmmed.Rows(j)("RATE")) - discount + (looseamount) - dtpharmmed.Rows(j)("BMN_IPCRNOTEAMT").ToString()
                     Else
-                        dr("NetAmnt") = (qty * dtpharmmed.Rows(j)("RATE")) - diocunt
-                        dr("Balance") = (qty * dtpharmmed.Rows(j)("RATE")) - diocunt - dtpharmmed.Rows(j)("BMN_IPCRNOTEAMT").ToString()
+                        dr("NetAmnt") = (qty * dtpharmmed.Rows(j)("RATE")) - discount
+                        dr("Balance") = (qty * dtpharmmed.Rows(j)("RATE")) - discount - dtpharmmed.Rows(j)("BMN_IPCRNOTEAMT").ToString()
                     End If
 
                     ' The refund fields start at zero and are filled in on the page.

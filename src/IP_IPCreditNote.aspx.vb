@@ -19,8 +19,7 @@ Partial Class IP_IPCreditNote
 
         Dim _GHospital As New Cylaza.Mediware.CAS.Core.HospitalDto
         _GHospital = Hosp.Retrieve(htab).ElementAtOrDefault(0)
-        decimalCnt = _GHospital.HospitalDecimal
-        decimalcount = decimalCnt
+        decimalcount = _GHospital.HospitalDecimal
 
         Dim GSTDT As New DataTable
         GSTDT = New HospitalBLL().GetTaxSettings(CStr(Session("HoCode")))
@@ -30,7 +29,7 @@ Partial Class IP_IPCreditNote
             _genFun.RunScript(Me, "$('.displayTax').show();", True)
         End If
 
-        hidDecimalcount.Value = CStr(decimalCnt)
+        hidDecimalcount.Value = CStr(decimalcount)
 
         noinsured_amount = 0D
         _genFun.RunScript(Me, "setPageNation()", True)
@@ -290,7 +289,7 @@ Partial Class IP_IPCreditNote
                                 txtscheme.Value = bill.Rows(0).Item("SCHEME").ToString()
 
                                 Dim CopayTable As New DataTable
-                                CopayTable = _GBill.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
+                                CopayTable = pharmacyBLL.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
 
                                 If CopayTable Is Nothing Then
                                     'leave previous value
