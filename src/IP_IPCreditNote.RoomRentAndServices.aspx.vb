@@ -15,7 +15,7 @@ Partial Class IP_IPCreditNote
         Dim dt As New DataTable
         Dim dt1 As DataTable
         dt1 = crobj.FetchRoomRentDetails(dmcslno)
-        Dim i As New Integer
+        Dim i As Integer
         ' With no fetched rows, the returned table has no columns at all, not just no rows.
         If (dt1.Rows.Count > 0) Then
             dt.Columns.Add("Slno")
@@ -175,10 +175,10 @@ Partial Class IP_IPCreditNote
             dt.Columns.Add("splitper")
 
             Dim slno As Integer = 1
-            Dim i As New Integer
-            Dim j As New Integer
+            Dim i As Integer
+            Dim j As Integer
             For i = 0 To distcode.Rows.Count - 1
-                Dim sinp As Integer = 0
+                Dim headerAdded As Integer = 0
                 For j = 0 To dt1.Rows.Count - 1
                     If (dt1.Rows(j)("PC_DESC").ToString() = distcode.Rows(i)("PC_DESC").ToString()) Then
 
@@ -188,7 +188,7 @@ Partial Class IP_IPCreditNote
 
                             ' A category header is added only before its first kept line, so a
                             ' category whose lines are all fully refunded gets no header row.
-                            If (sinp = 0) Then
+                            If (headerAdded = 0) Then
                                 Dim drr As DataRow
                                 drr = dt.NewRow()
                                 ' Header rows put the category text in Slno and do not take a
@@ -202,7 +202,7 @@ Partial Class IP_IPCreditNote
                                 drr("display") = "none"
                                 dt.Rows.Add(drr)
 
-                                sinp = 1
+                                headerAdded = 1
                             End If
 
                             Dim dr As DataRow

@@ -38,8 +38,8 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control245(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            ' The literal text is read from the page resource at the given offset and length. The
-            ' last argument marks that text as ASCII only.
+            ' The literal text is the view text kept under this offset (App_Data/IPCreditNote.view);
+            ' the length and the ASCII-only flag are not read.
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(269116, 3746, True))
         End Sub
 
@@ -163,7 +163,7 @@ Namespace ASP
             Dim Container As RepeaterItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Container = CType(target.BindingContainer, RepeaterItem)
-            ' This value becomes the CSS display of the Description cell, so a value such as
+            ' This value becomes the CSS display of the Item cell, so a value such as
             ' "none" hides the cell for this row.
             target.SetDataBoundString(0, Convert.ToString(Container.DataItem("display"), CultureInfo.CurrentCulture))
         End Sub
@@ -285,7 +285,7 @@ Namespace ASP
             ' An empty alt text treats the icon as decorative, so screen readers skip it.
             ctrl.Alt = ""
             ctrl.Src = "../img/insurance.png"
-            ' Floating right keeps the icon at the far edge of the Description cell, beside the
+            ' Floating right keeps the icon at the far edge of the Item cell, beside the
             ' procedure text.
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "float: right;")
             ctrl.ID = "imgGenBillInsurance"
@@ -310,7 +310,7 @@ Namespace ASP
             Dim result As DataBoundLiteralControl
             Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)
             ctrl.TemplateControl = Me
-            ' Static text closes the Description cell and opens the Hourly cell up to its display
+            ' Static text closes the Item cell and opens the Refunded qty cell up to its display
             ' value.
             ctrl.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 5%; text-align: right; display: ")
             ctrl.SetStaticString(1, """>" & vbCrLf & "                                                    ")
@@ -334,7 +334,7 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("type", "text")
             CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
             ctrl.ID = "genbilltblHRLY"
-            ' The "decimalPoint" class is shared by the Hourly, Qty and Rate boxes, so anything
+            ' The "decimalPoint" class is shared by the two quantity boxes and Rate, so anything
             ' keyed on that class treats all three alike.
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "rptlabel decimalPoint")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control259
@@ -346,7 +346,7 @@ Namespace ASP
             Dim Container As RepeaterItem
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
             Container = CType(target.BindingContainer, RepeaterItem)
-            ' RefQty fills the column headed "Hourly", not a quantity column.
+            ' RefQty fills the column headed "Refunded qty".
             target.Value = Convert.ToString(Container.DataItem("RefQty"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -355,8 +355,8 @@ Namespace ASP
             Dim result As DataBoundLiteralControl
             Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)
             ctrl.TemplateControl = Me
-            ' Static text closes the Hourly cell and opens the Qty cell; its width matches the
-            ' Hourly cell at 5%.
+            ' Static text closes the Refunded qty cell and opens the Balance qty cell; its width
+            ' matches the Refunded qty cell at 5%.
             ctrl.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 5%; text-align: right; display: ")
             ctrl.SetStaticString(1, """>" & vbCrLf & "                                                    ")
             AddHandler ctrl.DataBinding, AddressOf __DataBind__control260
@@ -389,8 +389,7 @@ Namespace ASP
             Dim Container As RepeaterItem
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
             Container = CType(target.BindingContainer, RepeaterItem)
-            ' BalQty fills the column headed "Qty"; the T.Qty header has no cell of its own in
-            ' this template.
+            ' BalQty fills the column headed "Balance qty".
             target.Value = Convert.ToString(Container.DataItem("BalQty"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -423,7 +422,7 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
             ctrl.ID = "genbilltblRATE"
             ' "Dlbl" is added here but not on the quantity fields, so styling or script that
-            ' targets it picks up Rate and not Hourly or Qty.
+            ' targets it picks up Rate and not the two quantity boxes.
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "Dlbl rptlabel decimalPoint")
             AddHandler ctrl.DataBinding, AddressOf __DataBinding__control263
             result = ctrl

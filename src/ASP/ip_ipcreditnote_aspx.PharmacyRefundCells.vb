@@ -189,8 +189,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim ctrl As HtmlInputHidden = New HtmlInputHidden()
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
-        ' This field and the two after it hold the row's input tax credit document number, type
-        ' and serial number, each scoped to its row by the RepeaterItem.
+        ' This field and the two after it hold the row's item document number, type and serial
+        ' number (itc_docno, itc_doctype, itc_slno), each scoped to its row by the RepeaterItem.
         ctrl.ID = "hidphyitcdocno"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control334
         result = ctrl
@@ -334,8 +334,8 @@ Partial Class ip_ipcreditnote_aspx
         ctrl.TemplateControl = Me
         CType(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
-        ' The tax rate, split percentage and total tax fields below follow the same row-scoped ID,
-        ' hidden-post and culture rules as the co-pay percentage.
+        ' The tax rate, split percentage and total tax fields below follow the same row-scoped ID
+        ' and culture rules as the co-pay percentage.
         ctrl.ID = "hidPharmTaxper"
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "Dlbl rptlabel")
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control340

@@ -442,8 +442,7 @@ Partial Public Class ip_ipcreditnote_aspx
         __ctrl = New System.Web.UI.DataBoundLiteralControl(2, 1)
         __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, ControlChars.NewLine & "                                                </td>" & ControlChars.NewLine & "                                                <td style=""width: 6%; text-align: right; display: ")
-        ' This last cell also sets white-space: normal, so its content may wrap, unlike the cells
-        ' before it.
+        ' This cell also sets white-space: normal, so its content may wrap.
         __ctrl.SetStaticString(1, "; white-space: normal;"">" & ControlChars.NewLine & "                                                    ")
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBind__control175
         Return __ctrl

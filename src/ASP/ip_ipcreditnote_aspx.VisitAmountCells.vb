@@ -380,9 +380,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim Container As System.Web.UI.WebControls.RepeaterItem
         Dim target As System.Web.UI.HtmlControls.HtmlInputText = CType(sender, System.Web.UI.HtmlControls.HtmlInputText)
         Container = CType(target.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
-        ' The refund net amount is shown exactly as the data item supplies it. Nothing in this row
-        ' recalculates it from the refund quantity and rate boxes, so it does not follow unsaved
-        ' edits in those boxes.
+        ' The refund net amount is shown as the data item supplies it; the page script recalculates
+        ' it when the refund quantity or rate boxes change.
         target.Value = Convert.ToString(Container.DataItem("refNetAmnt"), System.Globalization.CultureInfo.CurrentCulture)
 
     End Sub

@@ -403,8 +403,7 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()> _
         Private Sub __BuildControl__control151(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            ' Offset and length index the page's resource block, and the text rendered is whatever
-            ' sits at that range. The pair must match that block exactly.
+            ' The text rendered is the view text kept under this offset; the length is not read.
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(262025, 3318, True))
         End Sub
 
