@@ -43,7 +43,6 @@ Partial Class ip_ipcreditnote_aspx
         ' wrapped in another naming container inside the item template, binding throws
         ' InvalidCastException.
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
         ' This handler runs only during DataBind, while DataItem holds the current row. Items
         ' rebuilt on postback without a fresh DataBind keep their posted or view-state values.
         Dim dataItem As Object = container.DataItem
@@ -51,7 +50,7 @@ Partial Class ip_ipcreditnote_aspx
         ' dropped column fails only at run time, when the first row binds. Convert.ToString turns
         ' DBNull or Nothing into an empty string. It formats numbers with the request thread's
         ' culture, so 12.5 can render as "12,5".
-        boundControl.Value = Convert.ToString(dataItem("Discount"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("Discount"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -75,14 +74,13 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As DataBoundLiteralControl = target
         Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
         ' Slot 0 is the only bound slot the constructor reserved, so any other index is out of
         ' range. The field must hold a CSS display keyword such as "none". A DBNull or Nothing
         ' value becomes an empty string, which leaves "display: ". Browsers drop that declaration,
         ' so the cell is shown.
-        boundControl.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -104,11 +102,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
         Dim dataItem As Object = container.DataItem
         ' Same binding rules as the discount cell. A missing "refNetAmnt" field fails at bind
         ' time, and an empty value shows as a blank cell.
-        boundControl.Value = Convert.ToString(dataItem("refNetAmnt"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("refNetAmnt"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -127,10 +124,9 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As DataBoundLiteralControl = target
         Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        boundControl.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -152,10 +148,9 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
         Dim dataItem As Object = container.DataItem
         ' Same null and culture handling as the discount value.
-        boundControl.Value = Convert.ToString(dataItem("copay"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("copay"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -176,11 +171,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' Culture formatting applies here too, so script that parses this percentage sees the
         ' request culture's decimal separator.
-        boundControl.Value = Convert.ToString(dataItem("copayperc"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("copayperc"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -201,11 +195,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' An empty string here means the row's "itc_docno" was DBNull or Nothing. Server code
         ' reading it back cannot tell that apart from a genuinely empty value.
-        boundControl.Value = Convert.ToString(dataItem("itc_docno"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("itc_docno"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -224,9 +217,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
-        boundControl.Value = Convert.ToString(dataItem("itc_doctype"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("itc_doctype"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -245,9 +237,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
-        boundControl.Value = Convert.ToString(dataItem("itc_slno"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("itc_slno"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -268,10 +259,9 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As DataBoundLiteralControl = target
         Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        boundControl.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -295,11 +285,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
         Dim dataItem As Object = container.DataItem
         ' This handler is bound to the same "display" flag logic only through the surrounding
         ' literal. Hiding the cell does not clear this value, which still posts back.
-        boundControl.Value = Convert.ToString(dataItem("taxdesc"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("taxdesc"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -320,11 +309,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' The tax code travels hidden next to its description so the posted form keeps the code,
         ' not just the visible text.
-        boundControl.Value = Convert.ToString(dataItem("taxcode"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("taxcode"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -347,11 +335,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' Culture formatting applies to the rate, so a fractional rate can arrive with a comma
         ' separator under some cultures.
-        boundControl.Value = Convert.ToString(dataItem("taxper"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("taxper"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -372,11 +359,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' "splitper" is bound separately from "taxper". Both must be present on each data item, or
         ' binding fails at run time.
-        boundControl.Value = Convert.ToString(dataItem("splitper"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("splitper"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -397,10 +383,9 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As DataBoundLiteralControl = target
         Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        boundControl.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -423,11 +408,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputText = CType(sender, HtmlInputText)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputText = target
         Dim dataItem As Object = container.DataItem
         ' Same late-bound lookup and null handling. A DBNull total renders as a blank field, not
         ' "0".
-        boundControl.Value = Convert.ToString(dataItem("tottax"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("tottax"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -450,9 +434,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
-        boundControl.Value = Convert.ToString(dataItem("tottaxch"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("tottaxch"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -473,11 +456,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' Each row needs both "tottaxch" and "tottaxcr", or binding fails on the first row that
         ' lacks one.
-        boundControl.Value = Convert.ToString(dataItem("tottaxcr"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("tottaxcr"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -499,11 +481,10 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim boundControl As HtmlInputHidden = target
         Dim dataItem As Object = container.DataItem
         ' Same null and culture rules: DBNull gives an empty string, and decimals use the request
         ' culture's separator.
-        boundControl.Value = Convert.ToString(dataItem("cgst"), CultureInfo.CurrentCulture)
+        target.Value = Convert.ToString(dataItem("cgst"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _

@@ -23,7 +23,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control221() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "surgerybotrefrate"
@@ -50,7 +50,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control222() As Global.System.Web.UI.DataBoundLiteralControl
         Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         __ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, "" & ChrW(13) & ChrW(10) & "                                                </td>" & ChrW(13) & ChrW(10) & "                                                <td style=""width: 6%; text-align: ri" & _
                 "ght; display: ")
         __ctrl.SetStaticString(1, """>" & ChrW(13) & ChrW(10) & "                                                    ")
@@ -76,7 +76,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control223() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "surgerybotdiscount"
@@ -103,7 +103,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control224() As Global.System.Web.UI.DataBoundLiteralControl
         Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         __ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, "" & ChrW(13) & ChrW(10) & "                                                </td>" & ChrW(13) & ChrW(10) & "                                                <td style=""width: 6%; text-align: ri" & _
                 "ght; display: ")
         __ctrl.SetStaticString(1, "; white-space: normal;"">" & ChrW(13) & ChrW(10) & "                                                    ")
@@ -129,7 +129,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control225() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "surgerybotrefnetamnt"
@@ -156,7 +156,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control226() As Global.System.Web.UI.DataBoundLiteralControl
         Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         __ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, "" & ChrW(13) & ChrW(10) & "                                                </td>" & ChrW(13) & ChrW(10) & "                                                <td style=""width: 6%; text-align: ri" & _
                 "ght; display: ")
         __ctrl.SetStaticString(1, """>" & ChrW(13) & ChrW(10) & "                                                    ")
@@ -182,7 +182,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control227() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "sugerybotcop"
@@ -209,7 +209,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control228() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         __ctrl.ID = "surgerybotcopayper"
         AddHandler __ctrl.DataBinding, AddressOf Me.__DataBinding__control228
@@ -234,7 +234,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control229() As Global.System.Web.UI.DataBoundLiteralControl
         Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         __ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, "" & ChrW(13) & ChrW(10) & "                                                </td>" & ChrW(13) & ChrW(10) & "                                                <td style=""widt" & _
                 "h: 6%; padding-left: 8px; text-align: left; display: ")
         __ctrl.SetStaticString(1, """ class=""displayTax"">" & ChrW(13) & ChrW(10) & "                                                    ")
@@ -260,7 +260,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control230() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "text-align: left")
@@ -288,7 +288,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control231() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "hidproctaxcode"
@@ -315,7 +315,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control232() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 80%;")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
@@ -343,7 +343,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control233() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 80%;")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
@@ -371,7 +371,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control234() As Global.System.Web.UI.DataBoundLiteralControl
         Dim __ctrl As Global.System.Web.UI.DataBoundLiteralControl
         __ctrl = New Global.System.Web.UI.DataBoundLiteralControl(2, 1)
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         __ctrl.SetStaticString(0, "" & ChrW(13) & ChrW(10) & "                                                </td>" & ChrW(13) & ChrW(10) & "                                                <td style=""wi" & _
                 "dth: 6%; text-align: right; display: ")
         __ctrl.SetStaticString(1, """ class=""displayTax"">" & ChrW(13) & ChrW(10) & "                                                    ")
@@ -397,7 +397,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control235() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 80%;")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
@@ -425,7 +425,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control236() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "hidproctottaxch"
@@ -452,7 +452,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control237() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "hidproctottaxcr"
@@ -479,7 +479,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control238() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "hidProcCgst"
@@ -506,7 +506,7 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Function __BuildControl__control239() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim __ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         __ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        __ctrl.TemplateControl = CType(Me,Global.System.Web.UI.TemplateControl)
+        __ctrl.TemplateControl = Me
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         CType(__ctrl,Global.System.Web.UI.IAttributeAccessor).SetAttribute("readonly", "readonly")
         __ctrl.ID = "hidProcCgstCH"

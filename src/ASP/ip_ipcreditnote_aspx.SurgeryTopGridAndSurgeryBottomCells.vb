@@ -155,7 +155,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlrptsurgTop() As Global.System.Web.UI.WebControls.Repeater
         Dim ctrl As Global.System.Web.UI.WebControls.Repeater
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.WebControls.Repeater))
+        ctrl = New Global.System.Web.UI.WebControls.Repeater()
         Me.rptsurgTop = ctrl
         ctrl.TemplateControl = Me
         ctrl.HeaderTemplate = New Global.System.Web.UI.CompiledTemplateBuilder(AddressOf Me.__BuildControl__control151)
@@ -168,7 +168,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlsurgtopTOTDSC() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputText))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText()
         Me.surgtopTOTDSC = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -186,7 +186,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlsurgtopTOTNETAMNT() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputText))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText()
         Me.surgtopTOTNETAMNT = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -204,7 +204,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlsurgtopTOTCOPAY() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputText))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText()
         Me.surgtopTOTCOPAY = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -222,7 +222,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControltxtSurgeryTotTaxSum() As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputText
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputText))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputText()
         Me.txtSurgeryTotTaxSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "text")
@@ -240,7 +240,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgeryTotTaxCHSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgeryTotTaxCHSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -258,7 +258,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgeryTotTaxCRSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgeryTotTaxCRSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -276,7 +276,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgeryCgstSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgeryCgstSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -294,7 +294,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgeryCgstCHSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgeryCgstCHSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -312,7 +312,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgeryCgstCRSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgeryCgstCRSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -330,7 +330,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgerySgstSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgerySgstSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -348,7 +348,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgerySgstCHSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgerySgstCHSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
@@ -366,7 +366,7 @@ Partial Public Class ip_ipcreditnote_aspx
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidSurgerySgstCRSum() As Global.System.Web.UI.HtmlControls.HtmlInputHidden
         Dim ctrl As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-        ctrl = Global.System.Activator.CreateInstance(GetType(Global.System.Web.UI.HtmlControls.HtmlInputHidden))
+        ctrl = New Global.System.Web.UI.HtmlControls.HtmlInputHidden()
         Me.hidSurgerySgstCRSum = ctrl
         ctrl.TemplateControl = Me
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
