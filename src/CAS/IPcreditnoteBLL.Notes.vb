@@ -71,7 +71,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return grid
         End Function
 
-        Private Shared Function Str(value As Object) As String
+        Private Shared Function TextOf(value As Object) As String
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
             Return Convert.ToString(value, CultureInfo.CurrentCulture)
         End Function
@@ -86,7 +86,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             For Each row As DataRow In table.Rows
                 Dim match As Boolean = True
                 For k As Integer = 0 To keys.Length - 1 Step 2
-                    If Str(row(keys(k))) <> keys(k + 1) Then match = False : Exit For
+                    If TextOf(row(keys(k))) <> keys(k + 1) Then match = False : Exit For
                 Next
                 If match Then Return row
             Next
@@ -107,36 +107,36 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>The refund of the saved line: the columns every grid shows the same way.</summary>
         Private Shared Sub SetRefund(row As DataRow, line As DataRow, discountPercentColumn As String, slno As Integer)
             row("Slno") = slno.ToString(CultureInfo.InvariantCulture)
-            row("RefRate") = Str(line("rin_rate"))
-            row("copay") = Str(line("rin_copayment"))
-            row("ric_slno") = Str(line("ric_slno"))
-            row("Discount") = Str(line("rin_disamt"))
-            row(discountPercentColumn) = Str(line("rin_disper"))
-            row("Rate") = Str(line("rid_actualrate"))
+            row("RefRate") = TextOf(line("rin_rate"))
+            row("copay") = TextOf(line("rin_copayment"))
+            row("ric_slno") = TextOf(line("ric_slno"))
+            row("Discount") = TextOf(line("rin_disamt"))
+            row(discountPercentColumn) = TextOf(line("rin_disper"))
+            row("Rate") = TextOf(line("rid_actualrate"))
             If row.Table.Columns.Contains("cspan") Then
                 row("cspan") = "1"
                 row("display") = ""
                 row("HStyle") = ""
             End If
-            row("taxdesc") = Str(line("rin_taxdesc"))
-            row("taxcode") = Str(line("rin_taxcode"))
-            row("taxper") = Str(line("rin_taxper"))
-            row("tottax") = Str(line("rin_tottax"))
-            row("tottaxch") = Str(line("rin_tottaxch"))
-            row("tottaxcr") = Str(line("rin_tottaxcr"))
-            row("cgst") = Str(line("rin_cgst"))
-            row("cgstch") = Str(line("rin_cgstch"))
-            row("cgstcr") = Str(line("rin_cgstcr"))
-            row("sgst") = Str(line("rin_sgst"))
-            row("sgstch") = Str(line("rin_sgstch"))
-            row("sgstcr") = Str(line("rin_sgstcr"))
-            row("splitper") = Str(line("rin_taxsplitper"))
+            row("taxdesc") = TextOf(line("rin_taxdesc"))
+            row("taxcode") = TextOf(line("rin_taxcode"))
+            row("taxper") = TextOf(line("rin_taxper"))
+            row("tottax") = TextOf(line("rin_tottax"))
+            row("tottaxch") = TextOf(line("rin_tottaxch"))
+            row("tottaxcr") = TextOf(line("rin_tottaxcr"))
+            row("cgst") = TextOf(line("rin_cgst"))
+            row("cgstch") = TextOf(line("rin_cgstch"))
+            row("cgstcr") = TextOf(line("rin_cgstcr"))
+            row("sgst") = TextOf(line("rin_sgst"))
+            row("sgstch") = TextOf(line("rin_sgstch"))
+            row("sgstcr") = TextOf(line("rin_sgstcr"))
+            row("splitper") = TextOf(line("rin_taxsplitper"))
         End Sub
 
         ''' <summary>Net amount of a bill line and its balance after all live refunds.</summary>
         Private Shared Sub SetAmounts(row As DataRow, net As Decimal, refunded As Decimal)
-            row("NetAmnt") = Str(net)
-            row("Balance") = Str(net - refunded)
+            row("NetAmnt") = TextOf(net)
+            row("Balance") = TextOf(net - refunded)
         End Sub
 
         ' ------------------------------------------------------------ a saved note, grid by grid
@@ -148,31 +148,31 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "copayper", "ric_slno", "Acttax"})
             Dim saved As DataTable = NoteLines(ricSlno, "ROM")
             If saved.Rows.Count = 0 Then Return grid
-            Dim bill As DataTable = FetchRoomRentDetails(Str(saved.Rows(0)("dmc_slno")))
+            Dim bill As DataTable = FetchRoomRentDetails(TextOf(saved.Rows(0)("dmc_slno")))
             Dim slno As Integer = 1
             For Each line As DataRow In saved.Rows
-                Dim b As DataRow = FindLine(bill, "rm_slno", Str(line("rin_moduleslno")))
+                Dim billLine As DataRow = FindLine(bill, "rm_slno", TextOf(line("rin_moduleslno")))
                 Dim row As DataRow = grid.NewRow()
                 SetRefund(row, line, "DisP", slno)
-                row("Category") = If(b Is Nothing, Str(line("rin_pcdesc")), Str(b("pc_desc")))
-                row("Categorycode") = Str(line("pc_code"))
-                Select Case Str(line("rmc_occupby"))
+                row("Category") = If(billLine Is Nothing, TextOf(line("rin_pcdesc")), TextOf(billLine("pc_desc")))
+                row("Categorycode") = TextOf(line("pc_code"))
+                Select Case TextOf(line("rmc_occupby"))
                     Case "P" : row("Ocby") = "Patient"
                     Case "B" : row("Ocby") = "Bystander"
-                    Case Else : row("Ocby") = Str(line("rmc_occupby"))
+                    Case Else : row("Ocby") = TextOf(line("rmc_occupby"))
                 End Select
-                row("Qty") = If(b Is Nothing, Str(line("rin_qty")), Str(b("rdn_days")))
-                If b IsNot Nothing Then
-                    SetAmounts(row, Dec(b("rdn_days")) * Dec(b("rdn_amount")) - Dec(b("rdn_disamt")), Dec(b("rdn_refnetamt")))
-                    row("copayper") = Str(b("copayper"))
+                row("Qty") = If(billLine Is Nothing, TextOf(line("rin_qty")), TextOf(billLine("rdn_days")))
+                If billLine IsNot Nothing Then
+                    SetAmounts(row, Dec(billLine("rdn_days")) * Dec(billLine("rdn_amount")) - Dec(billLine("rdn_disamt")), Dec(billLine("rdn_refnetamt")))
+                    row("copayper") = TextOf(billLine("copayper"))
                 End If
-                row("RefQty") = Str(line("rin_qty"))
-                row("refNetAmnt") = Str(line("rin_netamt"))
-                row("pdcode") = Str(line("pd_code"))
-                row("rtcode") = Str(line("rt_code"))
-                row("mslno") = Str(line("rin_moduleslno"))
-                row("rpcscheme") = Str(line("ric_scheme"))
-                row("Acttax") = Str(line("rin_tottax"))
+                row("RefQty") = TextOf(line("rin_qty"))
+                row("refNetAmnt") = TextOf(line("rin_netamt"))
+                row("pdcode") = TextOf(line("pd_code"))
+                row("rtcode") = TextOf(line("rt_code"))
+                row("mslno") = TextOf(line("rin_moduleslno"))
+                row("rpcscheme") = TextOf(line("ric_scheme"))
+                row("Acttax") = TextOf(line("rin_tottax"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -186,38 +186,38 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "richour", "mslno", "rpcscheme", "copayperc", "RIC_SLNO"})
             Dim saved As DataTable = NoteLines(ricSlno, "SVR")
             If saved.Rows.Count = 0 Then Return grid
-            Dim bill As DataTable = FetchServicesDetails(Str(saved.Rows(0)("dmc_slno")))
+            Dim bill As DataTable = FetchServicesDetails(TextOf(saved.Rows(0)("dmc_slno")))
             Dim categories As New List(Of String)()
             For Each line As DataRow In saved.Rows
-                If Not categories.Contains(Str(line("pc_code"))) Then categories.Add(Str(line("pc_code")))
+                If Not categories.Contains(TextOf(line("pc_code"))) Then categories.Add(TextOf(line("pc_code")))
             Next
             Dim slno As Integer = 1
             For Each category As String In categories
                 Dim headed As Boolean = False
                 For Each line As DataRow In saved.Rows
-                    If Str(line("pc_code")) <> category Then Continue For
-                    Dim b As DataRow = FindLine(bill, "sv_slno", Str(line("rin_moduleslno")))
+                    If TextOf(line("pc_code")) <> category Then Continue For
+                    Dim billLine As DataRow = FindLine(bill, "sv_slno", TextOf(line("rin_moduleslno")))
                     If Not headed Then
-                        Dim header As DataRow = AddHeader(grid, "Slno", If(b Is Nothing, Str(line("rin_pcdesc")), Str(b("pc_desc"))), "13")
+                        Dim header As DataRow = AddHeader(grid, "Slno", If(billLine Is Nothing, TextOf(line("rin_pcdesc")), TextOf(billLine("pc_desc"))), "13")
                         header("Categorycode") = category
                         headed = True
                     End If
                     Dim row As DataRow = grid.NewRow()
                     SetRefund(row, line, "DisP", slno)
                     row("Categorycode") = category
-                    row("Procedures") = If(b Is Nothing, "", Str(b("pdc_desc")))
-                    row("Hourly") = If(Str(line("ric_hour")) = "N", "No", "Yes")
-                    If b IsNot Nothing Then
-                        row("Qty") = Str(b("svn_qty"))
-                        SetAmounts(row, Dec(b("svn_qty")) * Dec(b("svn_rate")) - Dec(b("svn_disamt")), Dec(b("svn_refnetamt")))
-                        row("copayperc") = Str(b("ip_copaymentper"))
+                    row("Procedures") = If(billLine Is Nothing, "", TextOf(billLine("pdc_desc")))
+                    row("Hourly") = If(TextOf(line("ric_hour")) = "N", "No", "Yes")
+                    If billLine IsNot Nothing Then
+                        row("Qty") = TextOf(billLine("svn_qty"))
+                        SetAmounts(row, Dec(billLine("svn_qty")) * Dec(billLine("svn_rate")) - Dec(billLine("svn_disamt")), Dec(billLine("svn_refnetamt")))
+                        row("copayperc") = TextOf(billLine("ip_copaymentper"))
                     End If
-                    row("RefQty") = Str(line("rin_qty"))
-                    row("refNetAmnt") = Str(line("rin_netamt"))
-                    row("pdcode") = Str(line("pd_code"))
-                    row("richour") = Str(line("ric_hour"))
-                    row("mslno") = Str(line("rin_moduleslno"))
-                    row("rpcscheme") = Str(line("ric_scheme"))
+                    row("RefQty") = TextOf(line("rin_qty"))
+                    row("refNetAmnt") = TextOf(line("rin_netamt"))
+                    row("pdcode") = TextOf(line("pd_code"))
+                    row("richour") = TextOf(line("ric_hour"))
+                    row("mslno") = TextOf(line("rin_moduleslno"))
+                    row("rpcscheme") = TextOf(line("ric_scheme"))
                     grid.Rows.Add(row)
                     slno += 1
                 Next
@@ -232,28 +232,28 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "mslno", "rpcscheme", "copayperc", "vs_code", "ric_slno"})
             Dim saved As DataTable = NoteLines(ricSlno, "IPV")
             If saved.Rows.Count = 0 Then Return grid
-            Dim bill As DataTable = FetchVisitDetails(Str(saved.Rows(0)("dmc_slno")))
-            Dim header As DataRow = AddHeader(grid, "Slno", Str(saved.Rows(0)("rin_pcdesc")), "13")
-            header("CategoryCode") = Str(saved.Rows(0)("pc_code"))
+            Dim bill As DataTable = FetchVisitDetails(TextOf(saved.Rows(0)("dmc_slno")))
+            Dim header As DataRow = AddHeader(grid, "Slno", TextOf(saved.Rows(0)("rin_pcdesc")), "13")
+            header("CategoryCode") = TextOf(saved.Rows(0)("pc_code"))
             Dim slno As Integer = 1
             For Each line As DataRow In saved.Rows
-                Dim b As DataRow = FindLine(bill, "vs_slno", Str(line("rin_moduleslno")))
+                Dim billLine As DataRow = FindLine(bill, "vs_slno", TextOf(line("rin_moduleslno")))
                 Dim row As DataRow = grid.NewRow()
                 SetRefund(row, line, "DisP", slno)
-                row("CategoryCode") = Str(line("pc_code"))
+                row("CategoryCode") = TextOf(line("pc_code"))
                 row("Qty") = "1"
-                If b IsNot Nothing Then
-                    row("Doctor") = Str(b("docname"))
-                    row("VisitType") = Str(b("vsc_desc"))
-                    SetAmounts(row, Dec(b("vsn_rate")) - Dec(b("vsn_disamt")), Dec(b("vsn_refnetamt")))
-                    row("copayperc") = Str(b("vsn_copaymentper"))
+                If billLine IsNot Nothing Then
+                    row("Doctor") = TextOf(billLine("docname"))
+                    row("VisitType") = TextOf(billLine("vsc_desc"))
+                    SetAmounts(row, Dec(billLine("vsn_rate")) - Dec(billLine("vsn_disamt")), Dec(billLine("vsn_refnetamt")))
+                    row("copayperc") = TextOf(billLine("vsn_copaymentper"))
                 End If
-                row("RefQty") = Str(line("rin_qty"))
-                row("refNetAmnt") = Str(line("rin_netamt"))
-                row("pdcode") = Str(line("pd_code"))
-                row("mslno") = Str(line("rin_moduleslno"))
-                row("rpcscheme") = Str(line("ric_scheme"))
-                row("vs_code") = Str(line("vs_code"))
+                row("RefQty") = TextOf(line("rin_qty"))
+                row("refNetAmnt") = TextOf(line("rin_netamt"))
+                row("pdcode") = TextOf(line("pd_code"))
+                row("mslno") = TextOf(line("rin_moduleslno"))
+                row("rpcscheme") = TextOf(line("ric_scheme"))
+                row("vs_code") = TextOf(line("vs_code"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -268,35 +268,35 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "balanceloose", "itn_breakqty"})
             Dim saved As DataTable = NoteLines(ricSlno, "PHY")
             If saved.Rows.Count = 0 Then Return grid
-            Dim bill As DataTable = FetchPharmDetails(Str(saved.Rows(0)("dmc_slno")))
-            Dim categoryName As String = Str(saved.Rows(0)("rin_pcdesc"))
+            Dim bill As DataTable = FetchPharmDetails(TextOf(saved.Rows(0)("dmc_slno")))
+            Dim categoryName As String = TextOf(saved.Rows(0)("rin_pcdesc"))
             Dim header As DataRow = AddHeader(grid, "Slno", categoryName, "13")
             header("Category") = categoryName
-            header("CategoryCode") = Str(saved.Rows(0)("pc_code"))
+            header("CategoryCode") = TextOf(saved.Rows(0)("pc_code"))
             Dim slno As Integer = 1
             For Each line As DataRow In saved.Rows
-                Dim b As DataRow = FindLine(bill, "bmc_slno", Str(line("rin_moduleslno")), "itc_slno", Str(line("bmc_cnt")))
+                Dim billLine As DataRow = FindLine(bill, "bmc_slno", TextOf(line("rin_moduleslno")), "itc_slno", TextOf(line("bmc_cnt")))
                 Dim row As DataRow = grid.NewRow()
                 SetRefund(row, line, "DisP", slno)
-                row("Category") = Str(line("rin_pcdesc"))
-                row("CategoryCode") = Str(line("pc_code"))
-                row("Qty") = Str(line("rin_qty"))
-                If b IsNot Nothing Then
-                    row("Medicine") = Str(b("itc_desc"))
-                    row("RefQty") = Str(b("bdn_retqty"))
-                    row("Loose") = Str(b("bdn_loose"))
-                    row("balanceloose") = Str(Dec(b("bdn_loose")) - Dec(b("bdn_retlos")))
-                    row("itn_breakqty") = Str(b("itn_breakqty"))
-                    SetAmounts(row, Dec(b("bdn_qty")) * Dec(b("rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_ipcrnoteamt")))
-                    row("copayperc") = Str(b("rpn_copaymentper"))
+                row("Category") = TextOf(line("rin_pcdesc"))
+                row("CategoryCode") = TextOf(line("pc_code"))
+                row("Qty") = TextOf(line("rin_qty"))
+                If billLine IsNot Nothing Then
+                    row("Medicine") = TextOf(billLine("itc_desc"))
+                    row("RefQty") = TextOf(billLine("bdn_retqty"))
+                    row("Loose") = TextOf(billLine("bdn_loose"))
+                    row("balanceloose") = TextOf(Dec(billLine("bdn_loose")) - Dec(billLine("bdn_retlos")))
+                    row("itn_breakqty") = TextOf(billLine("itn_breakqty"))
+                    SetAmounts(row, Dec(billLine("bdn_qty")) * Dec(billLine("rate")) - Dec(billLine("bmn_disamt")), Dec(billLine("bmn_ipcrnoteamt")))
+                    row("copayperc") = TextOf(billLine("rpn_copaymentper"))
                 End If
-                row("refNetAmnt") = Str(line("rin_netamt"))
-                row("pdcode") = Str(line("pd_code"))
-                row("rpcscheme") = Str(line("ric_scheme"))
-                row("mslno") = Str(line("rin_moduleslno"))
-                row("itc_docno") = Str(line("itc_docno"))
-                row("itc_doctype") = Str(line("itc_doctype"))
-                row("itc_slno") = Str(line("bmc_cnt"))
+                row("refNetAmnt") = TextOf(line("rin_netamt"))
+                row("pdcode") = TextOf(line("pd_code"))
+                row("rpcscheme") = TextOf(line("ric_scheme"))
+                row("mslno") = TextOf(line("rin_moduleslno"))
+                row("itc_docno") = TextOf(line("itc_docno"))
+                row("itc_doctype") = TextOf(line("itc_doctype"))
+                row("itc_slno") = TextOf(line("bmc_cnt"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -310,45 +310,45 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "display", "HStyle", "pdcode", "mslno", "rpcscheme", "bmc_cnt", "deductperc", "ric_slno"})
             Dim saved As DataTable = NoteLines(ricSlno, "BIL")
             If saved.Rows.Count = 0 Then Return grid
-            Dim bill As DataTable = FetchGenbillDetails(Str(saved.Rows(0)("dmc_slno")))
+            Dim bill As DataTable = FetchGenbillDetails(TextOf(saved.Rows(0)("dmc_slno")))
             Dim bills As New List(Of String)()
             For Each line As DataRow In saved.Rows
-                If Not bills.Contains(Str(line("rin_moduleslno"))) Then bills.Add(Str(line("rin_moduleslno")))
+                If Not bills.Contains(TextOf(line("rin_moduleslno"))) Then bills.Add(TextOf(line("rin_moduleslno")))
             Next
             Dim slno As Integer = 1
             For Each billSlno As String In bills
                 Dim headed As Boolean = False
                 For Each line As DataRow In saved.Rows
-                    If Str(line("rin_moduleslno")) <> billSlno Then Continue For
-                    Dim b As DataRow = FindLine(bill, "bmc_slno", billSlno, "bmc_cnt", Str(line("bmc_cnt")))
+                    If TextOf(line("rin_moduleslno")) <> billSlno Then Continue For
+                    Dim billLine As DataRow = FindLine(bill, "bmc_slno", billSlno, "bmc_cnt", TextOf(line("bmc_cnt")))
                     If Not headed Then
                         Dim title As String = ""
-                        If b IsNot Nothing Then
-                            title = "Bill# : " & Str(b("bm_no")) & " On " & CDate(b("bmd_date")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+                        If billLine IsNot Nothing Then
+                            title = "Bill# : " & TextOf(billLine("bm_no")) & " On " & CDate(billLine("bmd_date")).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
                         End If
                         Dim header As DataRow = AddHeader(grid, "Slno", title, "13")
-                        header("CategoryCode") = Str(line("pc_code"))
-                        header("Category") = Str(line("rin_pcdesc"))
+                        header("CategoryCode") = TextOf(line("pc_code"))
+                        header("Category") = TextOf(line("rin_pcdesc"))
                         headed = True
                     End If
                     Dim row As DataRow = grid.NewRow()
                     SetRefund(row, line, "DisP", slno)
-                    row("Category") = Str(line("rin_pcdesc"))
-                    row("CategoryCode") = Str(line("pc_code"))
-                    If b IsNot Nothing Then
-                        row("Procedures") = Str(b("pdc_desc"))
-                        row("RefQty") = Str(b("refqty"))
-                        row("BalQty") = Str(Dec(b("pdn_qty")) - Dec(b("refqty")))
-                        SetAmounts(row, Dec(b("pdn_qty")) * Dec(b("pdn_rate")) - Dec(b("bmn_disamt")), Dec(b("bmn_refnetamt")))
-                        row("copayperc") = Str(b("rpn_copaymentper"))
-                        row("deductperc") = Str(b("bmn_deductper"))
+                    row("Category") = TextOf(line("rin_pcdesc"))
+                    row("CategoryCode") = TextOf(line("pc_code"))
+                    If billLine IsNot Nothing Then
+                        row("Procedures") = TextOf(billLine("pdc_desc"))
+                        row("RefQty") = TextOf(billLine("refqty"))
+                        row("BalQty") = TextOf(Dec(billLine("pdn_qty")) - Dec(billLine("refqty")))
+                        SetAmounts(row, Dec(billLine("pdn_qty")) * Dec(billLine("pdn_rate")) - Dec(billLine("bmn_disamt")), Dec(billLine("bmn_refnetamt")))
+                        row("copayperc") = TextOf(billLine("rpn_copaymentper"))
+                        row("deductperc") = TextOf(billLine("bmn_deductper"))
                     End If
-                    row("RefQty2") = Str(line("rin_qty"))
-                    row("refNetAmnt") = Str(line("rin_netamt"))
-                    row("pdcode") = Str(line("pd_code"))
+                    row("RefQty2") = TextOf(line("rin_qty"))
+                    row("refNetAmnt") = TextOf(line("rin_netamt"))
+                    row("pdcode") = TextOf(line("pd_code"))
                     row("mslno") = billSlno
-                    row("rpcscheme") = Str(line("ric_scheme"))
-                    row("bmc_cnt") = Str(line("bmc_cnt"))
+                    row("rpcscheme") = TextOf(line("ric_scheme"))
+                    row("bmc_cnt") = TextOf(line("bmc_cnt"))
                     grid.Rows.Add(row)
                     slno += 1
                 Next
@@ -364,33 +364,33 @@ Namespace Cylaza.Mediware.CAS.Domain
             Dim saved As DataTable = NoteLines(ricSlno, "SUG")
             Dim fees As New List(Of DataRow)()
             For Each line As DataRow In saved.Rows
-                If Str(line("sr_fee")) <> "OT" Then fees.Add(line)
+                If TextOf(line("sr_fee")) <> "OT" Then fees.Add(line)
             Next
             If fees.Count = 0 Then Return grid
-            Dim dmcSlno As String = Str(fees(0)("dmc_slno"))
+            Dim dmcSlno As String = TextOf(fees(0)("dmc_slno"))
             Dim bill As DataTable = FetchSurgeryDetailstop(dmcSlno)
-            Dim first As DataRow = FindLine(bill, "srslno", Str(fees(0)("rin_moduleslno")))
-            AddHeader(grid, "Doctor", If(first Is Nothing, "", Str(first("srcdesc"))), "10")
+            Dim first As DataRow = FindLine(bill, "srslno", TextOf(fees(0)("rin_moduleslno")))
+            AddHeader(grid, "Doctor", If(first Is Nothing, "", TextOf(first("srcdesc"))), "10")
             Dim slno As Integer = 1
             For Each line As DataRow In fees
-                Dim b As DataRow = FindLine(bill, "srslno", Str(line("rin_moduleslno")), "pccode", Str(line("pc_code")),
-                                            "sr_fee", Str(line("sr_fee")), "docode", Str(line("do_code")))
+                Dim billLine As DataRow = FindLine(bill, "srslno", TextOf(line("rin_moduleslno")), "pccode", TextOf(line("pc_code")),
+                                            "sr_fee", TextOf(line("sr_fee")), "docode", TextOf(line("do_code")))
                 Dim row As DataRow = grid.NewRow()
                 SetRefund(row, line, "DisP", slno)
-                row("docode") = Str(line("do_code"))
-                row("Category") = Str(line("rin_pcdesc"))
-                row("Categorycode") = Str(line("pc_code"))
-                If b IsNot Nothing Then
-                    row("Doctor") = Str(b("docname"))
-                    SetAmounts(row, Dec(b("amt")) - Dec(b("dis")),
-                               Convert.ToDecimal(FetchSurgeryRATEDetailstop(Str(line("pc_code")), dmcSlno, "")))
-                    row("copayer") = Str(b("copayer"))
+                row("docode") = TextOf(line("do_code"))
+                row("Category") = TextOf(line("rin_pcdesc"))
+                row("Categorycode") = TextOf(line("pc_code"))
+                If billLine IsNot Nothing Then
+                    row("Doctor") = TextOf(billLine("docname"))
+                    SetAmounts(row, Dec(billLine("amt")) - Dec(billLine("dis")),
+                               Convert.ToDecimal(FetchSurgeryRATEDetailstop(TextOf(line("pc_code")), dmcSlno, "")))
+                    row("copayer") = TextOf(billLine("copayer"))
                 End If
-                row("RefNetAmnt") = Str(line("rin_netamt"))
-                row("mslno") = Str(line("rin_moduleslno"))
-                row("srcode") = Str(line("sr_code"))
-                row("sr_fee") = Str(line("sr_fee"))
-                row("rpcscheme") = Str(line("ric_scheme"))
+                row("RefNetAmnt") = TextOf(line("rin_netamt"))
+                row("mslno") = TextOf(line("rin_moduleslno"))
+                row("srcode") = TextOf(line("sr_code"))
+                row("sr_fee") = TextOf(line("sr_fee"))
+                row("rpcscheme") = TextOf(line("ric_scheme"))
                 grid.Rows.Add(row)
                 slno += 1
             Next
@@ -406,25 +406,25 @@ Namespace Cylaza.Mediware.CAS.Domain
             Dim bills As New Dictionary(Of String, DataTable)()
             Dim slno As Integer = 1
             For Each line As DataRow In saved.Rows
-                If Str(line("sr_fee")) <> "OT" Then Continue For
-                Dim surgery As String = Str(line("rin_moduleslno"))
+                If TextOf(line("sr_fee")) <> "OT" Then Continue For
+                Dim surgery As String = TextOf(line("rin_moduleslno"))
                 If Not bills.ContainsKey(surgery) Then bills(surgery) = FetchSurgeryDetailsBottom(surgery)
-                Dim b As DataRow = FindLine(bills(surgery), "pd_code", Str(line("pd_code")))
+                Dim billLine As DataRow = FindLine(bills(surgery), "pd_code", TextOf(line("pd_code")))
                 Dim row As DataRow = grid.NewRow()
                 SetRefund(row, line, "Disp", slno)
-                row("PDCode") = Str(line("pd_code"))
-                row("Hourly") = Str(line("ric_hour"))
-                If b IsNot Nothing Then
-                    row("Procedures") = Str(b("pdc_desc"))
-                    row("Qty") = Str(b("srn_qty"))
-                    SetAmounts(row, Dec(b("pdn_amount")), Dec(b("son_refund")))
-                    row("copayper") = Str(b("rpn_copaymentper"))
+                row("PDCode") = TextOf(line("pd_code"))
+                row("Hourly") = TextOf(line("ric_hour"))
+                If billLine IsNot Nothing Then
+                    row("Procedures") = TextOf(billLine("pdc_desc"))
+                    row("Qty") = TextOf(billLine("srn_qty"))
+                    SetAmounts(row, Dec(billLine("pdn_amount")), Dec(billLine("son_refund")))
+                    row("copayper") = TextOf(billLine("rpn_copaymentper"))
                 End If
-                row("RefQty") = Str(line("rin_qty"))
-                row("RefNetAmount") = Str(line("rin_netamt"))
+                row("RefQty") = TextOf(line("rin_qty"))
+                row("RefNetAmount") = TextOf(line("rin_netamt"))
                 row("mslno") = surgery
-                row("srcode") = Str(line("sr_code"))
-                row("RPC_SCHEME") = Str(line("ric_scheme"))
+                row("srcode") = TextOf(line("sr_code"))
+                row("RPC_SCHEME") = TextOf(line("ric_scheme"))
                 grid.Rows.Add(row)
                 slno += 1
             Next

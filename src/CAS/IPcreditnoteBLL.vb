@@ -162,9 +162,9 @@ Namespace Cylaza.Mediware.CAS.Domain
             Using connection As NpgsqlConnection = CasDb.Open()
                 CasDb.Execute(connection, Nothing,
                     "delete from transblock where trc_pkslno = @pk and trc_websessionid = @sid and trn_screen = @screen", args)
-                Dim left As Object = CasDb.Scalar(connection, Nothing,
+                Dim remaining As Object = CasDb.Scalar(connection, Nothing,
                     "select count(*) from transblock where trc_pkslno = @pk and trc_websessionid = @sid and trn_screen = @screen", args)
-                Return Convert.ToInt64(left) = 0
+                Return Convert.ToInt64(remaining) = 0
             End Using
         End Function
 
