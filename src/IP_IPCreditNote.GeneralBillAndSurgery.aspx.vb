@@ -81,7 +81,7 @@ Partial Class IP_IPCreditNote
                         ' Keeps an item only while (qty - refunded qty) * rate - discount amount -
                         ' credit-note amount > 0. Example: (5 - 2) * 100 - 30 - 50 = 220, so it is
                         ' kept.
-                        If (((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - Convert.ToDouble(dtgen.Rows(i)("BMN_DISAMT").ToString) - Convert.ToDouble(dtgen.Rows(i)("BMN_IPCRNOTEAMT").ToString)) > 0 Then
+                        If (((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - Convert.ToDouble(dtgen.Rows(i)("BMN_DISAMT").ToString) - Convert.ToDouble(dtgen.Rows(i)("BMN_IPCRNOTEAMT").ToString)) > 0 Then
                             If headerAdded = 0 Then
                                 Dim drgen1 As DataRow
                                 drgen1 = gen.NewRow
@@ -113,17 +113,17 @@ Partial Class IP_IPCreditNote
                             ' applied. Example: 3 * 100 = 300, 20% co-pay = 60, 10% discount of
                             ' 240 = 24. In any other mode the discount is 10% of 300 = 30.
                             If hfcopabased.Value = "D" Then
-                                amount = New Decimal((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE")) * Convert.ToDouble(dtgen.Rows(i)("RPN_COPAYMENTPER")) / 100)
-                                Dis = New Decimal((((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - Convert.ToDouble(amount)) * Convert.ToDouble(dtgen.Rows(i)("BMN_DISPER")) / 100)
+                                amount = New Decimal((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE")) * Convert.ToDouble(dtgen.Rows(i)("RPN_COPAYMENTPER")) / 100)
+                                Dis = New Decimal((((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - Convert.ToDouble(amount)) * Convert.ToDouble(dtgen.Rows(i)("BMN_DISPER")) / 100)
                             Else
-                                Dis = New Decimal((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE")) * Convert.ToDouble(dtgen.Rows(i)("BMN_DISPER")) / 100)
+                                Dis = New Decimal((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE")) * Convert.ToDouble(dtgen.Rows(i)("BMN_DISPER")) / 100)
                             End If
                             ' NetAmnt uses the discount recalculated from the percentage, not the
                             ' stored BMN_DISAMT used in the filter above.
-                            dr("NetAmnt") = ((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - CDbl(Convert.ToDouble(Dis).ToString)
+                            dr("NetAmnt") = ((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - CDbl(Convert.ToDouble(Dis).ToString)
                             ' Balance also subtracts the credit-note amount already issued against
                             ' the item. Example: 300 - 30 - 50 = 220.
-                            dr("Balance") = ((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Convert.ToDouble(Refqty.ToString)) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - CDbl(Convert.ToDouble(Dis).ToString) - Convert.ToDouble(dtgen.Rows(i)("BMN_IPCRNOTEAMT").ToString)
+                            dr("Balance") = ((Convert.ToDouble(dtgen.Rows(i)("PDN_QTY").ToString) - Refqty) * Convert.ToDouble(dtgen.Rows(i)("PDN_RATE"))) - CDbl(Convert.ToDouble(Dis).ToString) - Convert.ToDouble(dtgen.Rows(i)("BMN_IPCRNOTEAMT").ToString)
                             ' The refund entry columns start at zero for every item.
                             dr("RefQty2") = "0"
                             dr("RefRate") = "0.00"

@@ -10,18 +10,18 @@ Partial Class IP_IPCreditNote
     Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(sender As Object, e As EventArgs)
-        Dim Hospset As New HospitalSettingsDto
+        Dim Hospset As HospitalSettingsDto
         Dim Hosp As New HospitalBLL
         Dim htab As New Cylaza.Mediware.CAS.Core.Criteria
         Dim settingsBLL As New SettingsBLL
         _genFun.CheckSession()
         Hospset = settingsBLL.GetHospitalSettings()
 
-        Dim _GHospital As New Cylaza.Mediware.CAS.Core.HospitalDto
+        Dim _GHospital As Cylaza.Mediware.CAS.Core.HospitalDto
         _GHospital = Hosp.Retrieve(htab).ElementAtOrDefault(0)
         decimalcount = _GHospital.HospitalDecimal
 
-        Dim GSTDT As New DataTable
+        Dim GSTDT As DataTable
         GSTDT = New HospitalBLL().GetTaxSettings(CStr(Session("HoCode")))
         hidTax.Value = GSTDT.Rows(0).Item("MHC_GST").ToString()
         hdnUserShift.Value = GSTDT.Rows(0).Item("MHC_USERCASHSHIFT") & ""
@@ -148,7 +148,7 @@ Partial Class IP_IPCreditNote
                 End If
             End If
 
-            Dim swipetable As New DataTable
+            Dim swipetable As DataTable
             Dim opadvance As New OPAdvanceBLL
             swipetable = opadvance.GetSwipemachines()
             If swipetable.Rows.Count > 0 Then
@@ -172,7 +172,7 @@ Partial Class IP_IPCreditNote
 
         Try
             Dim objBill As New OPAdvanceBLL
-            Dim dt As New DataTable
+            Dim dt As DataTable
             dt = objBill.GetDiscountAuthority(usercode)
 
             DdlAuthority.DataSource = dt
@@ -228,7 +228,7 @@ Partial Class IP_IPCreditNote
                                 If bill.Rows(0).Item("Dmc_Copayded_Split").ToString() = "Y" Then
                                     divTopup.Visible = True
                                     hidTopInsslno.Value = bill.Rows(0).Item("Dmc_Copayded_Insslno").ToString
-                                    Dim TopDt As New DataTable
+                                    Dim TopDt As DataTable
                                     TopDt = opbill.Gettopupcust(hidTopInsslno.Value, CStr(Session("HoCode")))
                                     If TopDt.Rows.Count > 0 Then
                                         Dim topname As String = TopDt.Rows(0).Item("CUC_NAME").ToString
@@ -288,7 +288,7 @@ Partial Class IP_IPCreditNote
                                 txtinsurance.Value = bill.Rows(0).Item("INSURANCE").ToString()
                                 txtscheme.Value = bill.Rows(0).Item("SCHEME").ToString()
 
-                                Dim CopayTable As New DataTable
+                                Dim CopayTable As DataTable
                                 CopayTable = pharmacyBLL.GetCoPayDetailsFromPatInsurance(hidinsslno.Value, CStr(Session("HoCode")), Me.txtscheme.Value)
 
                                 If CopayTable Is Nothing Then
