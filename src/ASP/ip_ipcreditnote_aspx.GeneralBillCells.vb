@@ -444,7 +444,7 @@ Namespace ASP
             Dim result As DataBoundLiteralControl
             Dim ctrl As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)
             ctrl.TemplateControl = Me
-            ' Static text closes the Rate cell and opens the discount cell; the markup continues
+            ' Static text closes the Rate cell and opens the Disc. % cell; the markup continues
             ' past this literal with the remaining columns.
             ctrl.SetStaticString(0, vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 5%; text-align: right; display: ")
             ctrl.SetStaticString(1, """>" & vbCrLf & "                                                    ")
