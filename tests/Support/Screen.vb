@@ -306,8 +306,8 @@ Public Class FormField
 
     ''' <summary>The options (value, text) of a select of the page.</summary>
     Public Shared Function Options(page As String, name As String) As List(Of KeyValuePair(Of String, String))
-        Dim open As Match = Regex.Match(page, "<select name=""" & Regex.Escape(name) & """[^>]*>(.*?)</select>", RegexOptions.Singleline)
-        Return Regex.Matches(open.Groups(1).Value, "<option[^>]*value=""([^""]*)""[^>]*>([^<]*)</option>").Cast(Of Match)().
+        Dim selectElement As Match = Regex.Match(page, "<select name=""" & Regex.Escape(name) & """[^>]*>(.*?)</select>", RegexOptions.Singleline)
+        Return Regex.Matches(selectElement.Groups(1).Value, "<option[^>]*value=""([^""]*)""[^>]*>([^<]*)</option>").Cast(Of Match)().
             Select(Function(m) New KeyValuePair(Of String, String)(HttpUtility.HtmlDecode(m.Groups(1).Value), HttpUtility.HtmlDecode(m.Groups(2).Value))).ToList()
     End Function
 
