@@ -12,13 +12,13 @@ Partial Class IP_IPCreditNote
     Protected Sub Page_Load(sender As Object, e As EventArgs)
         Dim Hospset As HospitalSettingsDto
         Dim Hosp As New HospitalBLL
-        Dim htab As New Cylaza.Mediware.CAS.Core.Criteria
+        Dim hospitalCriteria As New Cylaza.Mediware.CAS.Core.Criteria
         Dim settingsBLL As New SettingsBLL
         _genFun.CheckSession()
         Hospset = settingsBLL.GetHospitalSettings()
 
         Dim _GHospital As Cylaza.Mediware.CAS.Core.HospitalDto
-        _GHospital = Hosp.Retrieve(htab).ElementAtOrDefault(0)
+        _GHospital = Hosp.Retrieve(hospitalCriteria).ElementAtOrDefault(0)
         decimalcount = _GHospital.HospitalDecimal
 
         Dim GSTDT As DataTable
@@ -171,9 +171,9 @@ Partial Class IP_IPCreditNote
     Private Sub LoadAuthority(ByVal usercode As String)
 
         Try
-            Dim objBill As New OPAdvanceBLL
+            Dim opAdvance As New OPAdvanceBLL
             Dim dt As DataTable
-            dt = objBill.GetDiscountAuthority(usercode)
+            dt = opAdvance.GetDiscountAuthority(usercode)
 
             DdlAuthority.DataSource = dt
             DdlAuthority.DataTextField = "DAC_DESC"
