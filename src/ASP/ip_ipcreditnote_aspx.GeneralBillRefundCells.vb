@@ -198,7 +198,7 @@ Partial Public Class ip_ipcreditnote_aspx
         target = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputText)
         Container = CType(target.BindingContainer, Global.System.Web.UI.WebControls.RepeaterItem)
         target.Value = Global.System.Convert.ToString(Container.DataItem("RefQty2"), Global.System.Globalization.CultureInfo.CurrentCulture)
-        target.Disabled = (If(Not IsDBNull(Container.DataItem("RIC_SLNO")), If(Container.DataItem("RIC_SLNO") = "", 0, 1), 0) <> 0)
+        target.Disabled = If(Not IsDBNull(Container.DataItem("RIC_SLNO")), If(Container.DataItem("RIC_SLNO") = "", False, True), False)
     End Sub
 
     '''<summary>
@@ -256,7 +256,7 @@ Partial Public Class ip_ipcreditnote_aspx
         target = CType(sender, Global.System.Web.UI.HtmlControls.HtmlInputText)
         Container = CType(target.BindingContainer, Global.System.Web.UI.WebControls.RepeaterItem)
         target.Value = Global.System.Convert.ToString(Container.DataItem("RefRate"), Global.System.Globalization.CultureInfo.CurrentCulture)
-        target.Disabled = (If(Not IsDBNull(Container.DataItem("RIC_SLNO")), If(Container.DataItem("RIC_SLNO") = "", 0, 1), 0) <> 0)
+        target.Disabled = If(Not IsDBNull(Container.DataItem("RIC_SLNO")), If(Container.DataItem("RIC_SLNO") = "", False, True), False)
     End Sub
 
     '''<summary>

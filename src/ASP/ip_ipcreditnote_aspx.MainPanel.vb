@@ -16,8 +16,8 @@ Partial Public Class ip_ipcreditnote_aspx
     Private Sub __BuildControl__control8(ByVal __ctrl As System.Web.UI.Control)
         Dim __parser As System.Web.UI.IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ControlChars.CrLf & "            "))
-        Dim ctlGenbtn As Global.System.Web.UI.WebControls.Button = Me.__BuildControlGenBtn()
-        __parser.AddParsedSubObject(ctlGenbtn)
+        Dim ctlGenBtn As Global.System.Web.UI.WebControls.Button = Me.__BuildControlGenBtn()
+        __parser.AddParsedSubObject(ctlGenBtn)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(ControlChars.CrLf & "            "))
         Dim ctlsaveserverbtn As Global.System.Web.UI.WebControls.Button = Me.__BuildControlsaveserverbtn()
         __parser.AddParsedSubObject(ctlsaveserverbtn)

@@ -74,13 +74,12 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
         ' Slot 0 is the only bound slot the constructor reserved, so any other index is out of
         ' range. The field must hold a CSS display keyword such as "none". A DBNull or Nothing
         ' value becomes an empty string, which leaves "display: ". Browsers drop that declaration,
         ' so the cell is shown.
-        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -124,9 +123,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -259,9 +257,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _
@@ -383,9 +380,8 @@ Partial Class ip_ipcreditnote_aspx
         Dim container As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         container = CType(target.BindingContainer, RepeaterItem)
-        Dim index As Integer = 0
         Dim dataItem As Object = container.DataItem
-        target.SetDataBoundString(index, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, Convert.ToString(dataItem("display"), CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()> _

@@ -91,9 +91,9 @@ Partial Public Class ip_ipcreditnote_aspx
     End Sub
 
     <DebuggerNonUserCode()> _
-    Private Sub __BuildControl__control197(ByVal ctrl As Control)
+    Private Sub __BuildControl__control197(ByVal __ctrl As Control)
         Dim literal198 As DataBoundLiteralControl = Me.__BuildControl__control198()
-        Dim parser As IParserAccessor = ctrl
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal198)
         Dim text199 As HtmlInputText = Me.__BuildControl__control199()
         parser.AddParsedSubObject(text199)
@@ -207,8 +207,8 @@ Partial Public Class ip_ipcreditnote_aspx
     End Sub
 
     <DebuggerNonUserCode()> _
-    Private Sub __BuildControl__control244(ByVal ctrl As Control)
-        Dim parser As IParserAccessor = ctrl
+    Private Sub __BuildControl__control244(ByVal __ctrl As Control)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </table>" & vbCrLf & "                                    "))
     End Sub
 
