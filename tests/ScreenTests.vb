@@ -124,8 +124,8 @@ Public Class ScreenTests
     <Fact>
     Public Sub GenerateSumsTheRefundPerCategoryAndWorksOutTheTotalsAndThePatientPayable()
         Dim bill As New Bill()
-        Dim room As String = Category("Ward " & bill.Id)
-        bill.AddRoom(room, 2, 1000, disPer:=10, disAmt:=200)
+        Dim ward As String = Category("Ward " & bill.Id)
+        bill.AddRoom(ward, 2, 1000, disPer:=10, disAmt:=200)
         bill.AddService(Procedure("X-ray chest", Category("Radiology " & bill.Id)), 2, 300)
         Dim page As Screen = Screen.SignIn()
         LoadBill(page, bill)
