@@ -72,8 +72,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         Private Shared Function TextOf(value As Object) As String
-            If value Is Nothing OrElse TypeOf value Is DBNull Then Return ""
-            Return Convert.ToString(value, CultureInfo.CurrentCulture)
+            Return If(CasDb.Text(value), "")
         End Function
 
         Private Shared Function Dec(value As Object) As Decimal
